@@ -1,0 +1,64 @@
+Imports System.Data.OleDb
+Module Module1
+    Public st As String = "provider=Microsoft.Jet.OLEDB.4.0;Data Source=Store.mdb"
+    Public cn As OleDbConnection = New OleDbConnection(st)
+
+    Public adp As OleDbDataAdapter = New OleDbDataAdapter()
+    Public dsDepo As DataSet = New DataSet()
+    Public ds As DataSet = New DataSet(), ds1 As DataSet = New DataSet(), ds2 As DataSet = New DataSet(), ds3 As DataSet = New DataSet(), pds As DataSet = New DataSet()
+
+    Public cmd As OleDbCommand
+    Public tables() As String
+    Public r, p As Integer
+    Public uuid, uuname, utype, QPst, CH, sPrint, startDat, stPrint As String
+    Public [Type] As String
+    Public sitem(12) As String, sblock(9) As String, smonth(12) As String, mon(12) As String
+    Public NoOfSite As Integer
+    Public BYear As String = "2022"
+    Public CashPurLimit As Long = 5000
+    Public LastPurRepoPeriod As String = ""
+    Public Email As String = ""
+    Public uptoFlag As Integer = 0
+    Public LastIssRepoPeriod As String = ""
+    Public LastDamRepoPeriod As String = ""
+
+    Public Sub loadTables()
+        Dim dt As DataTable
+        Dim cnt As Integer
+        If cn.State = ConnectionState.Closed Then cn.Open()
+        dt = cn.GetSchema("tables")
+        cnt = dt.Rows.Count
+        ' ReDim sets the upper bound, so this gives cnt + 1 slots and the last stays Nothing.
+        ReDim tables(cnt)
+        For i As Integer = 0 To cnt - 1
+            ' Column 2 of the OLE DB Tables schema is TABLE_NAME; with no restriction every table
+            ' type is listed.
+            tables(i) = dt.Rows(i)(2)
+        Next
+        ' Closes the shared connection even if it was open on entry.
+        cn.Close()
+    End Sub
+    ''' <summary>
+    ''' Indexes start at 1, so slot 0 stays Nothing, as do sblock 6 to 9.
+    ''' </summary>
+    Public Sub initItem()
+        sblock(1) = "Bankura_I"
+        sblock(2) = "Bankura_II"
+        sblock(3) = "Municipality"
+        sblock(4) = "Onda"
+        sblock(5) = "Borjora"
+        smonth(1) = "Jan."
+        smonth(2) = "Feb."
+        smonth(3) = "Mar."
+        smonth(4) = "Apr."
+        smonth(5) = "May."
+        smonth(6) = "Jun."
+        smonth(7) = "Jul."
+        smonth(8) = "Aug."
+        smonth(9) = "Sept."
+        smonth(10) = "Oct."
+        smonth(11) = "Nov."
+        smonth(12) = "Dec."
+    End Sub
+
+End Module
