@@ -77,7 +77,7 @@ Partial Public Class Material_PO
             ' culture keeps the inlined literal as plain digits.
             If Long.TryParse(po_no.Text, poNum) Then
                 qu = "select * from Material_PO_Item where po_NO=" & poNum.ToString(System.Globalization.CultureInfo.InvariantCulture)
-                dispItem(qu)
+                showItem(qu)
             End If
             MsgBox(" Successfully Update.")
 

@@ -548,7 +548,7 @@ Partial Public Class Material_PO
                 RefNo.Text = ds1.Tables("chal").Rows(0).Item(16).ToString()
 
                 qu = "select * from Material_PO_Item where po_NO=" & poNo
-                dispItem(qu)
+                showItem(qu)
 
             Else
                 MsgBox(" Invalid PO NO.")

@@ -61,4 +61,28 @@ Module Module1
         smonth(12) = "Dec."
     End Sub
 
+    ''' <summary>
+    ''' Returns the first column of the first Ledger row whose Lname matches, read through Val. It
+    ''' returns 0 when there is no match, and also when an exception occurs, because the function
+    ''' result is never assigned in that case. Callers treat 0 as "no ledger".
+    ''' </summary>
+    Public Function LedgerId(ByVal ln As String) As Integer
+        Try
+            st = "select * from Ledger  where Lname=?"
+            ' DataAdapter.Fill opens a closed connection and restores its state afterwards, so cn
+            ' does not need to be opened here.
+            adp = New OleDb.OleDbDataAdapter(st, cn)
+            adp.SelectCommand.Parameters.AddWithValue("?", If(ln, ""))
+            Dim ds As New DataSet
+            r = adp.Fill(ds, "cha")
+            If (r <> 0) Then
+                LedgerId = Val(ds.Tables("cha").Rows(0).Item(0).ToString)
+            Else
+                LedgerId = 0
+            End If
+        Catch ex As Exception
+            MsgBox("Not Created." + ex.ToString)
+        End Try
+    End Function
+
 End Module

@@ -63,4 +63,9 @@ Partial Class PurchaseReturn
     Friend WithEvents vno As System.Windows.Forms.ComboBox
     Friend WithEvents Label25 As System.Windows.Forms.Label
     Public WithEvents rd33 As System.Windows.Forms.RadioButton
+
+    ' Placeholder until the purchase return issue writes the layout.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+    End Sub
 End Class

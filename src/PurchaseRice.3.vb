@@ -48,29 +48,36 @@ Partial Public Class PurchaseRice
         cBuy.Text = ""
     End Sub
 
+
     ''' <summary>
-    ''' Returns the first column of the first Ledger row whose Lname matches, read through Val. It
-    ''' returns 0 when there is no match, and also when an exception occurs, because the function
-    ''' result is never assigned in that case. Callers treat 0 as "no ledger".
+    ''' Next purchase number: max(PurchaseId)+1 of PurchaseMaster, or 1 on an empty table.
     ''' </summary>
-    Function LedgerId(ByVal ln As String) As Integer
-        Try
-            st = "select * from Ledger  where Lname=?"
-            ' DataAdapter.Fill opens a closed connection and restores its state afterwards, so cn
-            ' does not need to be opened here.
-            adp = New OleDb.OleDbDataAdapter(st, cn)
-            adp.SelectCommand.Parameters.AddWithValue("?", If(ln, ""))
-            Dim ds As New DataSet
-            r = adp.Fill(ds, "cha")
-            If (r <> 0) Then
-                LedgerId = Val(ds.Tables("cha").Rows(0).Item(0).ToString)
-            Else
-                LedgerId = 0
-            End If
-        Catch ex As Exception
-            MsgBox("Not Created." + ex.ToString)
-        End Try
-    End Function
+    Sub nextID()
+        st = "select max(PurchaseId) from PurchaseMaster"
+        adp = New OleDb.OleDbDataAdapter(st, cn)
+        ds1 = New DataSet
+        r = adp.Fill(ds1, "cha")
+        If ds1.Tables("cha").Rows(0).Item(0).ToString = "" Then
+            cNo.Text = 1
+        Else
+            cNo.Text = ds1.Tables("cha").Rows(0).Item(0) + 1
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Next GRN number, one per item line across all purchases: max(GRNno)+1 of PurchaseItem, or 1.
+    ''' </summary>
+    Sub nextGRNno()
+        st = "select max(GRNno) from PurchaseItem"
+        adp = New OleDb.OleDbDataAdapter(st, cn)
+        ds1 = New DataSet
+        r = adp.Fill(ds1, "cha")
+        If ds1.Tables("cha").Rows(0).Item(0).ToString = "" Then
+            grnNo.Text = 1
+        Else
+            grnNo.Text = ds1.Tables("cha").Rows(0).Item(0) + 1
+        End If
+    End Sub
 
     Function VoucherNo() As Long
         Try

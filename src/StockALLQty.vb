@@ -1,0 +1,16 @@
+''' <summary>
+''' This class wraps the report StockALLQty.rpt so the report can be loaded as a typed object.
+''' </summary>
+Public Class StockALLQty
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "StockALLQty.rpt"
+        End Get
+        Set(ByVal value As String)
+            '// Do nothing
+        End Set
+    End Property
+
+End Class
