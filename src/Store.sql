@@ -643,3 +643,12 @@ CREATE TABLE Settings (
 );
 
 INSERT INTO Settings VALUES(1,5000,'','','','');
+
+CREATE TABLE Users (
+    UserId text(255),
+    Password text(255),
+    UserName text(255),
+    UserType text(255)
+);
+
+INSERT INTO Users VALUES('admin','admin','Administrator','Admin');
