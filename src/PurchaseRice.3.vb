@@ -301,7 +301,7 @@ Partial Public Class PurchaseRice
         End If
     End Function
 
-    Private Sub saveMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveMaster.Click
+    Private Sub saveMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles saveMaster.Click, SAVE.Click
         Dim dfullGr As String = Format(CDate(cdat.Text).Year, "0000")
         Dim dGr As String = Format(CDate(cdat.Text).Month, "00")
         Dim AddGr As String = Format(CDate(cdat.Text).Day, "00")

@@ -301,6 +301,7 @@ Partial Public Class PurchaseRice
     End Sub
 
     Private Sub po_no_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles po_no.SelectedIndexChanged
+        If loading Then Exit Sub
 
         ' The selected PO number is held in ke and written back after init(), so the queries below
         ' use it whatever init() does to po_no.
@@ -429,7 +430,7 @@ Partial Public Class PurchaseRice
         Try
 
 
-            st = "select distinct ChallanNo from PurchaseMaster order by 1"
+            st = "select distinct ChallanDetails from PurchaseMaster order by 1"
             adp = New OleDb.OleDbDataAdapter(st, cn)
             ds1 = New DataSet
             r = adp.Fill(ds1, "cha")

@@ -72,6 +72,11 @@ Public MustInherit Class FormTest
         Return CType(form.GetType.GetField(name, flags).GetValue(form), T)
     End Function
 
+    ''' <summary>The report the newest report viewer shows.</summary>
+    Protected Shared Function ShownReport() As CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Return Application.OpenForms.OfType(Of RepotPRINT).Last.CRV1.ReportSource
+    End Function
+
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
         Watch.Stop()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
