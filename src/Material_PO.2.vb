@@ -94,6 +94,8 @@ Partial Public Class Material_PO
     End Sub
 
     Private Sub Material_PO_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' A PO number set before Show (viewPO in the purchase forms) is kept and shown.
+        Dim preset As String = po_no.Text
 
         ' The tables are 1-based and index 0 is left unset. Ten sits in t(1), and teen starts at
         ' Eleven.
@@ -137,7 +139,12 @@ Partial Public Class Material_PO
             For i = 0 To r - 1
                 po_no.Items.Add(ds1.Tables("bill").Rows(i).Item(0).ToString)
             Next
-            NextID()
+            If preset = "" Then
+                NextID()
+            Else
+                po_no.Text = preset
+                If po_no.SelectedIndex < 0 Then po_no_SelectedIndexChanged_1(sender, e)
+            End If
         Catch ex As Exception
             MsgBox(" Data Not Properly Entered. " + ex.ToString)
 

@@ -149,8 +149,8 @@ Partial Public Class Material_PO
     End Sub
 
     ''' <summary>
-    ''' Same as showMaster, but also totals the lines. It relies on column 3 being the quantity and
-    ''' column 6 the amount in the query it is given.
+    ''' Same as showMaster, but also totals the lines of Material_PO_Item: column 3 the quantity,
+    ''' column 5 the amount and columns 11 to 13 the GST amounts.
     ''' </summary>
     Public Sub showItem(ByVal st As String)
         Try
@@ -158,6 +158,7 @@ Partial Public Class Material_PO
             Dim i As Integer
             Dim mtot As Double
             Dim mqty As Double
+            Dim mtax As Double
 
 
             dg1.DataSource = ds1
@@ -175,11 +176,14 @@ Partial Public Class Material_PO
                     ' The cell text is turned back into a number on adding. An empty or
                     ' non-numeric cell throws, goes to the catch and leaves the totals boxes as
                     ' they were.
-                    mtot += ds1.Tables("chal").Rows(i).Item(6).ToString
+                    mtot += ds1.Tables("chal").Rows(i).Item(5).ToString
                     mqty += ds1.Tables("chal").Rows(i).Item(3).ToString
+                    mtax += Val(ds1.Tables("chal").Rows(i).Item(11).ToString) + Val(ds1.Tables("chal").Rows(i).Item(12).ToString) + Val(ds1.Tables("chal").Rows(i).Item(13).ToString)
                 Next
                 woTamt.Text = (Format(mtot, "0.00"))
                 woQty.Text = (Format(mqty, "0.000"))
+                tamt.Text = woTamt.Text
+                ttax.Text = Format(mtax, "0.00")
                 co.Text = r
             Else
                 MsgBox("No Data Found.")
@@ -363,7 +367,7 @@ Partial Public Class Material_PO
     End Sub
     Private Sub pono_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
-    Private Sub woiDes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles woiDes.Click
+    Private Sub woiDes_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles woiDes.Click, Button7.Click
 
         Try
 
@@ -415,7 +419,6 @@ Partial Public Class Material_PO
     Private Sub downMemo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles downMemo.Click
 
         Dim i As Integer
-        Dim c1 As Integer
         Dim c As String
 
         c = po_no.Text
@@ -423,10 +426,9 @@ Partial Public Class Material_PO
         If c = "" Or po_no.Items.Count = 0 Then
             Exit Sub
         Else
-            c1 = (CInt(c))
             ' Steps to the previous PO. It stops at the first entry (index 0) and also when the
             ' text is not in the list (-1).
-            i = po_no.Items.IndexOf(c1)
+            i = po_no.Items.IndexOf(c)
             If i < 1 Then
                 Exit Sub
             Else
@@ -444,7 +446,6 @@ Partial Public Class Material_PO
         c = po_no.Text
 
 
-        Dim c1 As Integer
         If po_no.Items.Count = 0 Then
             Exit Sub
 
@@ -454,10 +455,9 @@ Partial Public Class Material_PO
         If c = "" Then
             i = 0
         Else
-            c1 = (CInt(c))
             ' When the text is not in the list, IndexOf gives -1, so the next step moves to the
             ' first entry.
-            i = po_no.Items.IndexOf(c1)
+            i = po_no.Items.IndexOf(c)
 
             If i = po_no.Items.Count - 1 Then
                 Exit Sub

@@ -64,7 +64,12 @@ Public MustInherit Class FormTest
 
     ''' <summary>Raises a control's Click as a user's click does, whether or not it is shown.</summary>
     Protected Shared Sub Click(control As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
+        Raise(control, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Raises an event through its On... method, as the control does.</summary>
+    Protected Shared Sub Raise(control As Control, method As String, args As EventArgs)
+        control.GetType.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType}, Nothing).Invoke(control, {args})
     End Sub
 
     Protected Shared Function Field(Of T)(form As Object, name As String) As T
