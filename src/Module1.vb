@@ -85,4 +85,30 @@ Module Module1
         End Try
     End Function
 
+    ''' <summary>
+    ''' The "Sum of Selected" job of the grids: each selected cell on a line of Sum_Display, then
+    ''' their total, as PurchaseRice's dgSum_Click does.
+    ''' </summary>
+    Public Sub sumSelected(ByVal dg As DataGridView)
+        Dim c As Integer = dg.GetCellCount(DataGridViewElementStates.Selected)
+        If c = 0 Then Exit Sub
+        Try
+            Dim str As New Text.StringBuilder
+            Dim tot As Double = 0
+            For i As Integer = 0 To c - 1
+                str.Append("Item " & (i + 1) & " : " & dg.SelectedCells(i).Value.ToString)
+                tot = tot + 0 + dg.SelectedCells(i).Value.ToString
+                str.Append(Environment.NewLine)
+            Next
+            tot = Format(tot, "0.00000")
+            str.Append("Total:(" & c & ") = " & tot)
+            Dim ds As New Sum_Display
+            ds.t1.Text = str.ToString
+            ds.Text = "Selected Cells Values."
+            ds.Show()
+        Catch ex As Exception
+            MsgBox("Invalid Data.")
+        End Try
+    End Sub
+
 End Module

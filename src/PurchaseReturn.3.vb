@@ -364,36 +364,43 @@ x:
     Private Sub amt_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles amt.TextChanged
     End Sub
     Private Sub dg1_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dg1.CellDoubleClick
+        ' This rejects header clicks (RowIndex -1) and the grid's last row.
+        If e.RowIndex < 0 Or e.RowIndex = dg1.RowCount - 1 Then
+            MsgBox("Selection is wrong. Double click on cell")
+            Exit Sub
+        End If
+        pickLine(dg1.Rows(e.RowIndex))
+    End Sub
+
+    ''' <summary>
+    ''' A line of the purchase into the line fields, with what is left to return of it.
+    ''' </summary>
+    Sub pickLine(ByVal line As DataGridViewRow)
         Try
-            ' This rejects header clicks (RowIndex -1) and the grid's last row.
-            If e.RowIndex < 0 Or e.RowIndex = dg1.RowCount - 1 Then
-                MsgBox("Selection is wrong. Double click on cell")
-                Exit Sub
-            End If
-            comm.Text = dg1.Rows(e.RowIndex).Cells(1).Value.ToString
-            uni.Text = dg1.Rows(e.RowIndex).Cells(2).Value.ToString
-            grnNo.Text = dg1.Rows(e.RowIndex).Cells(3).Value.ToString
+            comm.Text = line.Cells(1).Value.ToString
+            uni.Text = line.Cells(2).Value.ToString
+            grnNo.Text = line.Cells(3).Value.ToString
 
-            qt.Text = dg1.Rows(e.RowIndex).Cells(4).Value.ToString
-            purQt.Text = dg1.Rows(e.RowIndex).Cells(4).Value.ToString
+            qt.Text = line.Cells(4).Value.ToString
+            purQt.Text = line.Cells(4).Value.ToString
 
-            rat.Text = dg1.Rows(e.RowIndex).Cells(5).Value.ToString
-            amt.Text = dg1.Rows(e.RowIndex).Cells(6).Value.ToString
+            rat.Text = line.Cells(5).Value.ToString
+            amt.Text = line.Cells(6).Value.ToString
 
-            CGSTrat.Text = dg1.Rows(e.RowIndex).Cells(7).Value.ToString
-            lessRat.Text = dg1.Rows(e.RowIndex).Cells(8).Value.ToString
+            CGSTrat.Text = line.Cells(7).Value.ToString
+            lessRat.Text = line.Cells(8).Value.ToString
 
-            CGSTamt.Text = dg1.Rows(e.RowIndex).Cells(9).Value.ToString
-            less.Text = dg1.Rows(e.RowIndex).Cells(10).Value.ToString
+            CGSTamt.Text = line.Cells(9).Value.ToString
+            less.Text = line.Cells(10).Value.ToString
 
-            net.Text = dg1.Rows(e.RowIndex).Cells(11).Value.ToString
+            net.Text = line.Cells(11).Value.ToString
 
-            TyNa.Text = dg1.Rows(e.RowIndex).Cells(12).Value.ToString
-            SGSTrat.Text = dg1.Rows(e.RowIndex).Cells(13).Value.ToString
-            SGSTamt.Text = dg1.Rows(e.RowIndex).Cells(14).Value.ToString
-            cmnts.Text = dg1.Rows(e.RowIndex).Cells(15).Value.ToString
-            IGSTrat.Text = dg1.Rows(e.RowIndex).Cells(16).Value.ToString
-            IGSTamt.Text = dg1.Rows(e.RowIndex).Cells(17).Value.ToString
+            TyNa.Text = line.Cells(12).Value.ToString
+            SGSTrat.Text = line.Cells(13).Value.ToString
+            SGSTamt.Text = line.Cells(14).Value.ToString
+            cmnts.Text = line.Cells(15).Value.ToString
+            IGSTrat.Text = line.Cells(16).Value.ToString
+            IGSTamt.Text = line.Cells(17).Value.ToString
 
 
             'check rest qty

@@ -47,10 +47,10 @@ Namespace Global.System.Data.OleDb
             If IsExcel Then Exit Sub
             JetSql.RegisterFunctions()
             Dim isNew = Not File.Exists(DataSource)
+            Dim schema = If(isNew, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Store.sql")), "")
             Lite = New SqliteConnection("Data Source=" & DataSource & ";Pooling=False")
             Lite.Open()
             If isNew Then
-                Dim schema = File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Store.sql"))
                 For Each statement In Regex.Split(schema, ";\s*$", RegexOptions.Multiline)
                     If Regex.Replace(statement, "--.*$", "", RegexOptions.Multiline).Trim <> "" Then
                         Dim command As New OleDbCommand(statement, Me)
