@@ -77,6 +77,23 @@ Public MustInherit Class FormTest
         Return CType(form.GetType.GetField(name, flags).GetValue(form), T)
     End Function
 
+    ''' <summary>A purchase line of stock, written as PurchaseRice writes it (purchase id = GRN).</summary>
+    Protected Shared Sub Stock(grn As Integer, item As String, qty As Double, location As String, Optional rate As Double = 100)
+        Exec("INSERT INTO PurchaseMaster VALUES(" & grn & ",'05-04-2025','ABC Traders','','','NA','R" & grn & "',0,0,'CH','05-04-2025','05-04-2025',0,0,'',0,'n','admin[Administrator]','05-04-2025','','')")
+        Exec("insert into PurchaseItem values(" & grn & ",'" & item & "','Bag'," & grn & "," & qty & "," & rate & "," & qty * rate & ",9,0," & qty * rate * 0.09 & ",0," & qty * rate * 1.18 & ",'" & location & "',9," & qty * rate * 0.09 & ",'',0,0)")
+    End Sub
+
+    ''' <summary>Double-clicks a cell of a grid.</summary>
+    Protected Shared Sub DoubleClick(grid As DataGridView, row As Integer, Optional column As Integer = 1)
+        Raise(grid, "OnCellDoubleClick", New DataGridViewCellEventArgs(column, row))
+    End Sub
+
+    ''' <summary>Ticks a stock line of a form's dg2 and gives the quantity in the cell the form reads.</summary>
+    Protected Shared Sub Tick(grid As DataGridView, row As Integer, qty As Double, Optional qtyCell As Integer = 13)
+        grid.Rows(row).Cells("checkBoxColumn").Value = True
+        grid.Rows(row).Cells(qtyCell).Value = qty
+    End Sub
+
     ''' <summary>The report the newest report viewer shows.</summary>
     Protected Shared Function ShownReport() As CrystalDecisions.CrystalReports.Engine.ReportDocument
         Return Application.OpenForms.OfType(Of RepotPRINT).Last.CRV1.ReportSource
