@@ -87,13 +87,12 @@ Public Class IssueRetu
             adp.SelectCommand.Parameters.AddWithValue("?", CDbl(grnNo.Text))
             r = adp.Fill(ds, "cha")
 
-            If ds.Tables("cha").Rows(0).Item(0).ToString <> "" Then
-                rems = ds.Tables("cha").Rows(0).Item(0).ToString
-                rems = rems + qty.Text
-                If rems > Val(issqty.Text) Then
-                    MsgBox("Return-Qty Higher than Issue-Qty.")
-                    Exit Sub
-                End If
+            ' What is already returned of this line, if anything, plus this quantity.
+            rems = Val(ds.Tables("cha").Rows(0).Item(0).ToString)
+            rems = rems + qty.Text
+            If rems > Val(issqty.Text) Then
+                MsgBox("Return-Qty Higher than Issue-Qty.")
+                Exit Sub
             End If
 
             If cn.State = ConnectionState.Closed Then cn.Open()
