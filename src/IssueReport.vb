@@ -859,4 +859,8 @@ Public Class IssueReport
         filter(st, sender.Text)
 
     End Sub
+
+    Private Sub dgSum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgSum.Click
+        sumSelected(dg1)
+    End Sub
 End Class

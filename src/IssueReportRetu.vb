@@ -701,7 +701,7 @@ Public Class IssueReportRetu
         uptoFlag = 0
         If (sit.Text = "" Or sit.Text = "NA") And (poItem.Text = "" Or poItem.Text = "NA") Then
             st = "insert into Issue_PrintRetu select m.*,Commodity,Unit,Qty,ItemRem,Location,GRNno from Issue_MasterRetu m, Issue_ItemRetu i " & _
-           "where cdate(Return_Date)  between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') and m.Issue_Id=i.Issue_Id order by cdate(Return_Date)"
+           "where cdate(Return_Date)  between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') and m.Return_Id=i.Return_Id order by cdate(Return_Date)"
         ElseIf (sit.Text <> "" And sit.Text <> "NA") And (poItem.Text <> "" And poItem.Text <> "NA") Then
             st = "insert into Issue_PrintRetu select m.*,Commodity,Unit,Qty,ItemRem,Location,GRNno from Issue_MasterRetu m, Issue_ItemRetu i where Commodity='" & _
                  Replace(poItem.Text, "'", "''") & "' and ApprovedDate='" & Replace(sit.Text, "'", "''") & "' and cdate(Return_Date) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') and m.Return_Id=i.Return_Id order by cdate(Return_Date)"
@@ -799,4 +799,8 @@ Public Class IssueReportRetu
         End Try
     End Sub
 
+
+    Private Sub dgSum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgSum.Click
+        sumSelected(dg1)
+    End Sub
 End Class

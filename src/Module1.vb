@@ -92,6 +92,11 @@ Module Module1
     Public Sub sumSelected(ByVal dg As DataGridView)
         Dim c As Integer = dg.GetCellCount(DataGridViewElementStates.Selected)
         If c = 0 Then Exit Sub
+        MessageBox.Show("No of cells selected=" & c)
+        If dg.AreAllCellsSelected(True) Then
+            MessageBox.Show("All cells are selected." & c, "Selected Cells")
+            Exit Sub
+        End If
         Try
             Dim str As New Text.StringBuilder
             Dim tot As Double = 0

@@ -781,4 +781,8 @@ Public Class SiteToSiteTransferReport
         End Try
     End Sub
 
+
+    Private Sub dgSum_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgSum.Click
+        sumSelected(dg1)
+    End Sub
 End Class
