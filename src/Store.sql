@@ -130,7 +130,8 @@ CREATE TABLE PurchasePrint (
     SGSTAmt double,
     Comments text(255),
     iGSTRate double,
-    iGSTAmt double
+    iGSTAmt double,
+    Note1 text(255)
 );
 
 CREATE TABLE PurchaseItemPost (
