@@ -106,4 +106,19 @@ Public Class PurchaseTests
         Assert.Equal("ABC Traders", report.Rows.Rows(0)("Buyer"))
         Assert.Equal(2, report.Rows.Rows(1)(23))
     End Sub
+
+    <Fact>
+    Public Sub FinalAmountAndUpdateAddTheTcsToTheGrandTotal()
+        Dim p = DirectPurchase("ABC Traders")
+        AddLine(p, "Cement", "10", "350", "Store A")
+        p.OtherAmt1.Text = "50"
+        Click(p.fAmt)
+        Assert.Equal("3550.00", p.fAmt.Text)
+        p.tcsRat.Text = "1"
+        Click(p.updat)
+        Assert.Contains(" Successfully Updated.", Messages)
+        Assert.Equal("3585.50", p.GTOT.Text)
+        Dim head = Query("select NetAmount, OtherChargeAmt2, OtherChargeAmt3 from PurchaseMaster where PurchaseId=1").Rows(0)
+        Assert.Equal({3585.5, 1.0, 35.5}, head.ItemArray.Cast(Of Double).ToArray)
+    End Sub
 End Class
