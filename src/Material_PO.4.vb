@@ -47,7 +47,7 @@ Partial Public Class Material_PO
 
     Private Sub sele_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles sele.Click
         If po_no.Text = "" Or woiDes.Text.Trim = "" Then
-            MsgBox("Empty PO-No/Item.")
+            MsgBox("Item not Selected.")
             Exit Sub
         End If
         Try
@@ -88,7 +88,7 @@ Partial Public Class Material_PO
 
     Private Sub deleItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles deleItem.Click
         If po_no.Text = "" Or woiDes.Text.Trim = "" Then
-            MsgBox("Empty PO-No/Item.")
+            MsgBox("Item not Selected.")
             Exit Sub
         End If
         If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> Windows.Forms.DialogResult.Yes Then

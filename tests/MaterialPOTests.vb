@@ -41,7 +41,7 @@ Public Class MaterialPOTests
         Dim m = SavedPO("XYZ Steel")
         Messages.Clear()
         AddLine(m, "", "10", "350", "9")
-        Assert.Equal({"Empty PO-No/Item."}, Messages)
+        Assert.Equal({"Item not Selected."}, Messages)
     End Sub
 
     <Fact>
