@@ -63,6 +63,13 @@ Public Class IssueReportTests
         line = ShownReport().Rows.Rows.Cast(Of DataRow).Single
         Assert.Equal(2.0, line("Qty"))
         Assert.Equal("Period:: UpTo 30-04-2025", line("Note1"))
+        f.TyNa.Text = "Store A"
+        Click(f.Button5)
+        Assert.Equal(2, ShownReport().Rows.Rows.Count)
+        Click(f.sitebase)
+        Dim block = Assert.IsType(Of IssueBlockwise)(ShownReport()).Rows.Rows.Cast(Of DataRow).Single
+        Assert.Equal({"Cement_1", "Bag"}, {block("Commodity"), block("Unit")})
+        Assert.Equal(2.0, block("BLOCK_5"))
     End Sub
 
     <Fact>
