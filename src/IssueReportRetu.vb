@@ -33,6 +33,7 @@ Public Class IssueReportRetu
             LastIssRepoPeriod = ds.Tables("cha").Rows(0).Item(4).ToString
             LastDamRepoPeriod = ds.Tables("cha").Rows(0).Item(5).ToString
         End If
+        monthlyIssReturnReport()
 
         Try
             st = "select  distinct ApprovedDate from Issue_MasterRetu  order by 1"

@@ -404,6 +404,21 @@ CREATE TABLE SiteToSiteMaster (
     ApprovedDate text(255)
 );
 
+CREATE TABLE SiteToSite (
+    ID long,
+    TransferDate text(255),
+    FromLocation text(255),
+    RefNo text(255),
+    Vehicle text(255),
+    Remark memo,
+    Note1 text(255),
+    Lock text(255),
+    IssuedBy text(255),
+    PreparedDate text(255),
+    ApprovedBy text(255),
+    ApprovedDate text(255)
+);
+
 CREATE TABLE SiteToSiteItem (
     ID long,
     Commodity text(255),

@@ -119,4 +119,26 @@ Public Class OtherReportTests
         Dim line = ShownReport().Rows.Rows.Cast(Of DataRow).Single
         Assert.Equal({"Site B", "700.00"}, {line("ToLocation"), line("RefNo")})
     End Sub
+
+    <Fact>
+    Public Sub IssueReturnReportWritesLastMonthsReturnsOnOpening()
+        Stock(1, "Cement", 10, "Store A", 350)
+        Returned(1, LastMonth.AddDays(3).ToString("dd-MM-yyyy"), "Tower A", 2)
+        Dim f As New IssueReportRetu
+        f.Show()
+        Dim lines = IO.File.ReadAllLines(MonthlyFile("ECC-IssueReturnReport"))
+        Assert.Equal(2, lines.Length)
+        Assert.Contains("700.00", lines(1))
+    End Sub
+
+    <Fact>
+    Public Sub TransferReportWritesLastMonthsIssueRegisterOnOpening()
+        Stock(1, "Cement", 10, "Store A", 350)
+        Exec("insert into Issue_Master values(1,'" & LastMonth.AddDays(1).ToString("dd-MM-yyyy") & "','Tower A','R-1','','','','n','admin','','','')")
+        Exec("insert into Issue_Item values(1,'Cement','Bag',3,'','Store A',1)")
+        Dim f As New SiteToSiteTransferReport
+        f.Show()
+        Assert.Equal(2, IO.File.ReadAllLines(MonthlyFile("NBPL-IssueReport")).Length)
+        Assert.Equal(LastMonth.ToString("dd-MM-yyyy") & " To " & LastMonth.AddMonths(1).AddDays(-1).ToString("dd-MM-yyyy"), Query("select LastIssRepoPeriod from Settings").Rows(0)(0))
+    End Sub
 End Class
