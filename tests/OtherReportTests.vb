@@ -90,6 +90,8 @@ Public Class OtherReportTests
         f.cno.SelectedIndex = 0
         Click(f.upMemo)
         Assert.Equal("RR-2", f.RefNo.Text)
+        Click(f.exp_excel)
+        Assert.Contains("Cement", IO.File.ReadAllText(Path.Combine(Folder, "report.xls")))
         f.dg1.ClearSelection()
         f.dg1.Rows(0).Cells(5).Selected = True
         Click(f.dgSum)
@@ -107,6 +109,8 @@ Public Class OtherReportTests
         f.cno.SelectedIndex = 0
         Click(f.upMemo)
         Assert.Equal("T-2", f.RefNo.Text)
+        Click(f.exp_excel)
+        Assert.Contains("Site C", IO.File.ReadAllText(Path.Combine(Folder, "report.xls")))
         f.dg1.ClearSelection()
         f.dg1.Rows(0).Cells(5).Selected = True
         Click(f.dgSum)
