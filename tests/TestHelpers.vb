@@ -72,11 +72,6 @@ Public MustInherit Class FormTest
         control.GetType.GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType}, Nothing).Invoke(control, {args})
     End Sub
 
-    Protected Shared Function Field(Of T)(form As Object, name As String) As T
-        Dim flags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
-        Return CType(form.GetType.GetField(name, flags).GetValue(form), T)
-    End Function
-
     ''' <summary>A purchase line of stock, written as PurchaseRice writes it (purchase id = GRN).</summary>
     Protected Shared Sub Stock(grn As Integer, item As String, qty As Double, location As String, Optional rate As Double = 100)
         Exec("INSERT INTO PurchaseMaster VALUES(" & grn & ",'05-04-2025','ABC Traders','','','NA','R" & grn & "',0,0,'CH','05-04-2025','05-04-2025',0,0,'',0,'n','admin[Administrator]','05-04-2025','','')")
