@@ -82,6 +82,13 @@ x:
                 MsgBox(" Empty Data.")
                 Exit Sub
             End If
+            Dim d As Double
+            ' As in the purchase's update: fAmt 1000 and tcsRat 1 give tcsAmt 10.00 and GTOT
+            ' 1010.00.
+            d = fAmt.Text * tcsRat.Text / 100
+            tcsAmt.Text = Format(d, "0.00")
+            GTOT.Text = Format((CDbl(fAmt.Text) - 0 + CDbl(tcsAmt.Text)), "0.00")
+
             If cn.State = ConnectionState.Closed Then cn.Open()
             st = "delete from PurchaseMasterRetu where PurchaseId=?"
             cmd = New OleDbCommand(st, cn)
@@ -140,8 +147,8 @@ x:
             st = String.Concat(ca)
 
 
-            ' This re-inserts the header deleted above. It fills the time, grand total, TCS rate
-            ' and amount columns that the first save left as 0. Positions must match the column
+            ' This re-inserts the header deleted above. It fills the grand total, TCS rate and
+            ' amount columns that the first save left as 0. Positions must match the column
             ' order and the parameter order below.
             st = "INSERT INTO PurchaseMasterRetu VALUES(?,?,?,?,?,?,?,0,?,?,?,?,?,?,'',?,'n',?,?,'','')"
             cmd = New OleDbCommand(st, cn)
@@ -151,7 +158,7 @@ x:
             cmd.Parameters.AddWithValue("@Address", cAdd.Text.Trim)
             cmd.Parameters.AddWithValue("@TNo", tno.Text.Trim)
             cmd.Parameters.AddWithValue("@Remark", crem.Text)
-            cmd.Parameters.AddWithValue("@PTime", ctim.Text)
+            cmd.Parameters.AddWithValue("@RefNo", RefNo.Text)
             cmd.Parameters.AddWithValue("@GrandTotal", GTOT.Text)
             cmd.Parameters.AddWithValue("@ChallanDetails", invDetail.Text)
             cmd.Parameters.AddWithValue("@ChallanDate", invDat.Text)

@@ -225,6 +225,10 @@ Partial Public Class PurchaseReturn
         End If
         Try
             If cn.State = ConnectionState.Closed Then cn.Open()
+            rat_Leave(sender, e)
+            CGSTrat_Leave(sender, e)
+            SGSTrat_Leave(sender, e)
+            iGSTrat_Leave(sender, e)
             netCalcu()
             st = "insert into PurchaseItemRetu values(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
             cmd = New OleDbCommand(st, cn)

@@ -368,7 +368,7 @@ Partial Class PurchaseReturn
         Me.Label46.Name = "Label46"
         Me.Label46.Size = New System.Drawing.Size(90, 16)
         Me.Label46.TabIndex = 5057
-        Me.Label46.Text = "PO Item List"
+        Me.Label46.Text = "Returned Item List"
         Me.Label46.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
         'dg2
@@ -2044,7 +2044,7 @@ Partial Class PurchaseReturn
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(271, 15)
         Me.Label7.TabIndex = 1445
-        Me.Label7.Text = "To Delete Entry Double Click on Any Cell of Row"
+        Me.Label7.Text = "To Return Entry Double Click on Any Cell of Row"
         Me.Label7.UseWaitCursor = true
         '
         'dgSum

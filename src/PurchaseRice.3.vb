@@ -397,6 +397,13 @@ Partial Public Class PurchaseRice
                 MsgBox(" Empty Data.")
                 Exit Sub
             End If
+            Dim d As Double
+            ' For example, fAmt 100000 and tcsRat 0.1 give tcsAmt 100.00, so GTOT is 100100.00.
+            ' tcsAmt is rounded to 2 decimals before it is added.
+            d = fAmt.Text * tcsRat.Text / 100
+            tcsAmt.Text = Format(d, "0.00")
+            GTOT.Text = Format((CDbl(fAmt.Text) - 0 + CDbl(tcsAmt.Text)), "0.00")
+
             If (cn.State = ConnectionState.Closed) Then : cn.Open() : End If
 
             ' The update is a delete followed by an insert with the same PurchaseId. A zero row
@@ -409,13 +416,6 @@ Partial Public Class PurchaseRice
                 MsgBox("Invalid Purchase No.")
                 Exit Sub
             End If
-
-            Dim d As Double
-            ' For example, fAmt 100000 and tcsRat 0.1 give tcsAmt 100.00, so GTOT is 100100.00.
-            ' tcsAmt is rounded to 2 decimals before it is added.
-            d = fAmt.Text * tcsRat.Text / 100
-            tcsAmt.Text = Format(d, "0.00")
-            GTOT.Text = Format((CDbl(fAmt.Text) - 0 + CDbl(tcsAmt.Text)), "0.00")
 
             Dim itox As String
             itox = Now.Hour.ToString("00") + ":" + Now.Minute.ToString("00") + ":" + Now.Second.ToString("00")
@@ -431,7 +431,7 @@ Partial Public Class PurchaseRice
             cmd.Parameters.AddWithValue("?", cAdd.Text.Trim)
             cmd.Parameters.AddWithValue("?", tno.Text.Trim)
             cmd.Parameters.AddWithValue("?", crem.Text)
-            cmd.Parameters.AddWithValue("?", ctim.Text)
+            cmd.Parameters.AddWithValue("?", RefNo.Text)
             cmd.Parameters.AddWithValue("?", CDbl(GTOT.Text))
             cmd.Parameters.AddWithValue("?", invDetail.Text)
             cmd.Parameters.AddWithValue("?", po_no.Text)

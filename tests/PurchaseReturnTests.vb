@@ -47,6 +47,30 @@ Public Class PurchaseReturnTests
     End Sub
 
     <Fact>
+    Public Sub AReturnLineIsValuedAtItsReturnedQuantity()
+        Dim f = OpenedWithReturnHeader()
+        DoubleClickLine(f.dg1, 0)
+        f.qt.Text = "4"
+        Click(f.bsave_1)
+        Dim line = Query("select Amount,GSTAmt,SGSTAmt,NetAmt from PurchaseItemRetu").Rows(0)
+        Assert.Equal({1400.0, 126.0, 126.0, 1652.0}, line.ItemArray.Cast(Of Double).ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateStoresTheGrandTotalAndKeepsTheRefNo()
+        Dim f = OpenedWithReturnHeader()
+        DoubleClickLine(f.dg1, 0)
+        f.qt.Text = "4"
+        Click(f.bsave_1)
+        f.tcsRat.Text = "1"
+        Click(f.updat)
+        Assert.Equal({" Successfully Updated."}, Messages)
+        Dim head = Query("select NetAmount,OtherChargeAmt2,OtherChargeAmt3,RefNo from PurchaseMasterRetu").Rows(0)
+        Assert.Equal({1668.52, 1.0, 16.52}, {CDbl(head(0)), CDbl(head(1)), CDbl(head(2))})
+        Assert.Equal("R1", head(3))
+    End Sub
+
+    <Fact>
     Public Sub StepsBetweenPurchasesAndDeletesALineThenTheReturn()
         Dim f = OpenedWithReturnHeader()
         SavedPurchase(2, "XYZ Steel")

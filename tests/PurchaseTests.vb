@@ -41,6 +41,17 @@ Public Class PurchaseTests
     End Sub
 
     <Fact>
+    Public Sub APickedLineShowsItsIgstAmountAsSaved()
+        Dim p = DirectPurchase("ABC Traders")
+        p.IGSTrat.Text = "18"
+        p.IGSTamt.Text = "1339.20"
+        AddLine(p, "Steel", "120", "62", "Store A")
+        Assert.Equal(1339.2, CDbl(Query("select iGSTAmt from PurchaseItem").Rows(0)(0)))
+        DoubleClick(p.dg1, 0)
+        Assert.Equal("1339.2", p.IGSTamt.Text)
+    End Sub
+
+    <Fact>
     Public Sub ALineWithoutQuantityIsRefused()
         Dim p = DirectPurchase("ABC Traders")
         AddLine(p, "Cement", "", "350", "Store A")
@@ -120,5 +131,17 @@ Public Class PurchaseTests
         Assert.Equal("3585.50", p.GTOT.Text)
         Dim head = Query("select NetAmount, OtherChargeAmt2, OtherChargeAmt3 from PurchaseMaster where PurchaseId=1").Rows(0)
         Assert.Equal({3585.5, 1.0, 35.5}, head.ItemArray.Cast(Of Double).ToArray)
+        Assert.Equal("R-ABC Traders", Query("select RefNo from PurchaseMaster where PurchaseId=1").Rows(0)(0))
+    End Sub
+
+    <Fact>
+    Public Sub AWrongTcsRateIsRefusedAndThePurchaseKeepsItsHeader()
+        Dim p = DirectPurchase("ABC Traders")
+        AddLine(p, "Cement", "10", "350", "Store A")
+        Click(p.fAmt)
+        p.tcsRat.Text = "one"
+        Click(p.updat)
+        Assert.Equal({"Wrond Data Input."}, Messages)
+        Assert.Equal("ABC Traders", Query("select Buyer from PurchaseMaster where PurchaseId=1").Rows(0)(0))
     End Sub
 End Class

@@ -276,13 +276,14 @@ Namespace Global.System.Data.OleDb
         End Function
 
         ' Loads the rows with the .NET types Jet gives its columns: text String, long and counter
-        ' Integer, number and double Double.
+        ' Integer, number and double Double. Mono.Data.Sqlite hands a column declared REAL back
+        ' as a Single, so such a column is read with GetDouble, at the precision it is stored.
         Public Function Load(reader As SqliteDataReader, table As DataTable) As Integer
             Dim rows As New List(Of Object())
             While reader.Read()
                 Dim values(reader.FieldCount - 1) As Object
                 For i As Integer = 0 To reader.FieldCount - 1
-                    values(i) = If(reader.IsDBNull(i), DBNull.Value, reader.GetValue(i))
+                    values(i) = If(reader.IsDBNull(i), DBNull.Value, If(reader.GetFieldType(i) Is GetType(Single), reader.GetDouble(i), reader.GetValue(i)))
                 Next
                 rows.Add(values)
             End While
