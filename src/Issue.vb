@@ -19,7 +19,7 @@ Public Class Issue
             r = adp.Fill(ds, "cha")
             cno.Items.Clear()
             For i = 0 To r - 1
-                cno.Items.Add(ds.Tables("cha").Rows(i).Item(0).ToString)
+                cno.Items.Add(ds.Tables("cha").Rows(i).Item(0))
             Next
 
             st = "select distinct RefNo from Issue_Master order by 1"
@@ -484,7 +484,7 @@ Public Class Issue
 
         cno.Items.Clear()
         For i = 0 To lds.Tables("issue_Master").Rows.Count - 1
-            ' Ids are added as the database values, while the form load adds them as strings.
+            ' Ids are added as the database values, as the form load and Refresh add them.
             cno.Items.Add(lds.Tables("issue_Master").Rows(i).Item(0))
         Next
     End Sub
@@ -759,7 +759,7 @@ Public Class Issue
             r = adp.Fill(ds, "cha")
             cno.Items.Clear()
             For i = 0 To r - 1
-                cno.Items.Add(ds.Tables("cha").Rows(i).Item(0).ToString)
+                cno.Items.Add(ds.Tables("cha").Rows(i).Item(0))
             Next
 
             ds = New DataSet

@@ -851,10 +851,10 @@ Public Class IssueReport
     End Sub
 
     ''' <summary>
-    ''' Filters by location only. uptoFlag is not set here, so the period wording in filter follows
-    ''' the last button that set it.
+    ''' Filters by location only.
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
+        uptoFlag = 0
         st = "insert into Issue_Print select m.*,Commodity,Unit,Qty,ItemRem,Location,GRNno from Issue_Master m, Issue_Item i where Location='" & TyNa.Text.Replace("'", "''") & "' and  cdate(Issue_Date)  between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') and m.Issue_Id=i.Issue_Id order by cdate(Issue_Date)"
         filter(st, sender.Text)
 

@@ -173,10 +173,10 @@ Public Class IssueReportRetu
                         Dim Remark As Double = Format(approvedQty + AddVat - TotalQtyRate, "0.00")
                         ' Computed values go into existing text columns of the print table. RefNo
                         ' holds the value, Vehicle the tax, Remark the difference, ApprovedBy
-                        ' TotalQtyRate and ItemRem the rate. Rows sharing Issue_Id, Commodity and
+                        ' TotalQtyRate and ItemRem the rate. Rows sharing Return_Id, Commodity and
                         ' GRNno all get the same figures.
                         st = "update Issue_PrintRetu set RefNo='" & Format(Val(approvedQty), "0.00") & "',Vehicle='" & Format(Val(AddVat), "0.00") & "',Remark='" & Remark & _
-                             "',Lock='" & Replace(lock, "'", "''") & "',ApprovedBy='" & TotalQtyRate & "',ItemRem='" & Format(rateFC1, "0.00") & "' where Issue_Id=" & Issue_Id & " and Commodity='" & Replace(Commodity, "'", "''") & "' and GRNno=" & GRNno
+                             "',Lock='" & Replace(lock, "'", "''") & "',ApprovedBy='" & TotalQtyRate & "',ItemRem='" & Format(rateFC1, "0.00") & "' where Return_Id=" & Issue_Id & " and Commodity='" & Replace(Commodity, "'", "''") & "' and GRNno=" & GRNno
                         cmd = New OleDb.OleDbCommand(st, cn)
                         cmd.ExecuteNonQuery()
 

@@ -211,7 +211,7 @@ Public Class IssueRetu
         Try
 
             If cn.State = ConnectionState.Closed Then cn.Open()
-            If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = vbNo Then
+            If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> vbYes Then
                 Exit Sub
             End If
 

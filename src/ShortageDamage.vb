@@ -364,7 +364,7 @@ Public Class ShortageDamage
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Try
             If cn.State = ConnectionState.Closed Then cn.Open()
-            If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
+            If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> Windows.Forms.DialogResult.Yes Then
                 Exit Sub
             End If
             st = "delete from  issue_masterDamage where Damage_Id=?"
@@ -377,7 +377,7 @@ Public Class ShortageDamage
             cmd.ExecuteNonQuery()
             MsgBox("Successful Delete.")
 
-            sit.Text = ""
+            sit.Text = "Damage"
             iad.Text = ""
             txtitem.Text = ""
             txtqty.Text = ""
@@ -449,7 +449,7 @@ Public Class ShortageDamage
                 MsgBox(" Empty Field Data.")
                 Exit Sub
             End If
-            If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
+            If MessageBox.Show("Confirm Deletion. yes/no. Data will not be recover after deletion.", "Delete", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> Windows.Forms.DialogResult.Yes Then
                 Exit Sub
             End If
             st = "delete from  issue_ItemDamage where Commodity=? and Location=? and GRNno=? and Damage_Id=?"
@@ -599,14 +599,14 @@ Public Class ShortageDamage
             r = adp.Fill(ds, "cha")
             cno.Items.Clear()
             For i = 0 To r - 1
-                cno.Items.Add(ds.Tables("cha").Rows(i).Item(0).ToString)
+                cno.Items.Add(ds.Tables("cha").Rows(i).Item(0))
             Next
             ds = New DataSet
             dg1.DataSource = ds
             dg2.DataSource = ds
             nextID()
             tab1.Enabled = False
-            sit.Text = ""
+            sit.Text = "Damage"
             iad.Text = ""
             txtitem.Text = ""
             txtqty.Text = ""

@@ -317,7 +317,7 @@ Public Class ShortageDamageReport
             r = adp.Fill(ds, "cha")
             cno.Items.Clear()
             For i = 0 To r - 1
-                cno.Items.Add(ds.Tables("cha").Rows(i).Item(0).ToString)
+                cno.Items.Add(ds.Tables("cha").Rows(i).Item(0))
             Next
             ds = New DataSet
             ' An empty DataSet clears the grid.

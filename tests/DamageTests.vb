@@ -8,7 +8,6 @@ Public Class DamageTests
         Dim f As New ShortageDamage
         f.Show()
         f.cdat.Text = "11-04-2025"
-        f.sit.Text = "Damage"
         f.RefNo.Text = refNo
         Click(f.saveMast)
         Return f
@@ -59,6 +58,38 @@ Public Class DamageTests
         Assert.Equal(0, Query("select * from Issue_ItemDamage where Damage_Id=2").Rows.Count)
         Click(f.Button3)
         Assert.Equal(0, Query("select * from Issue_MasterDamage where Damage_Id=2").Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub ASecondDamageIsSavedAfterRefresh()
+        Dim f = SavedDamage("D-1")
+        Click(f.new_inv)
+        f.RefNo.Text = "D-2"
+        Click(f.saveMast)
+        Dim sites = Query("select IssueToProject from Issue_MasterDamage order by Damage_Id").Rows.Cast(Of DataRow)
+        Assert.Equal({"Damage", "Damage"}, sites.Select(Function(r) CStr(r(0))).ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub StepsFromATypedNumberAfterRefresh()
+        SavedDamage("D-1")
+        Dim f = SavedDamage("D-2")
+        Click(f.new_inv)
+        f.cno.Text = "2"
+        Click(f.downMemo)
+        Assert.Equal("D-1", f.RefNo.Text)
+    End Sub
+
+    <Fact>
+    Public Sub CancelKeepsTheLineAndTheDamage()
+        Stock(1, "Cement", 10, "Store A")
+        Dim f = SavedDamage()
+        DamageLine(f, 2)
+        Answer = DialogResult.Cancel
+        DoubleClick(f.dg1, 0)
+        Click(f.dele_item)
+        Click(f.Button3)
+        Assert.Equal(2, Query("select * from Issue_ItemDamage").Rows.Count + Query("select * from Issue_MasterDamage").Rows.Count)
     End Sub
 
     <Fact>

@@ -66,6 +66,7 @@ Public Class IssueReportTests
         f.TyNa.Text = "Store A"
         Click(f.Button5)
         Assert.Equal(2, ShownReport().Rows.Rows.Count)
+        Assert.Equal("Period::01-04-2025 To 30-04-2025", ShownReport().Rows.Rows(0)("Note1"))
         Click(f.sitebase)
         Dim block = Assert.IsType(Of IssueBlockwise)(ShownReport()).Rows.Rows.Cast(Of DataRow).Single
         Assert.Equal({"Cement_1", "Bag"}, {block("Commodity"), block("Unit")})

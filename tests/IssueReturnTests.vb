@@ -94,6 +94,16 @@ Public Class IssueReturnTests
     End Sub
 
     <Fact>
+    Public Sub CancelKeepsTheReturn()
+        Stock(1, "Cement", 10, "Store A")
+        IssuedCement()
+        ReturnLine(SavedReturn(), "1", "Store A")
+        Answer = DialogResult.Cancel
+        Click(Application.OpenForms.OfType(Of IssueRetu).Single.Button3)
+        Assert.Equal(2, Query("select * from Issue_ItemRetu").Rows.Count + Query("select * from Issue_MasterRetu").Rows.Count)
+    End Sub
+
+    <Fact>
     Public Sub PrintsTheReturnAndListsTheReturnsOfAReference()
         Stock(1, "Cement", 10, "Store A")
         IssuedCement()

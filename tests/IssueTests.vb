@@ -75,6 +75,21 @@ Public Class IssueTests
     End Sub
 
     <Fact>
+    Public Sub StepsFromATypedNumberAfterOpeningAndAfterRefresh()
+        SavedIssue("R-1")
+        Dim f = SavedIssue("R-2")
+        Dim opened As New Issue
+        opened.Show()
+        opened.cno.Text = "2"
+        Click(opened.downMemo)
+        Assert.Equal("R-1", opened.RefNo.Text)
+        Click(f.new_inv)
+        f.cno.Text = "1"
+        Click(f.upMemo)
+        Assert.Equal("R-2", f.RefNo.Text)
+    End Sub
+
+    <Fact>
     Public Sub PrintsTheIssueAndListsTheIssuesOfAReference()
         Stock(1, "Cement", 10, "Store A")
         Dim f = SavedIssue("R-9")

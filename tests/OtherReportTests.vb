@@ -58,6 +58,10 @@ Public Class OtherReportTests
         f.dg1.Rows(0).Cells(5).Selected = True
         Click(f.dgSum)
         Assert.EndsWith("= 1.5", Application.OpenForms.OfType(Of Sum_Display).Single.t1.Text)
+        Click(f.new_inv)
+        f.cno.Text = "2"
+        Click(f.downMemo)
+        Assert.Equal("D-1", f.RefNo.Text)
     End Sub
 
     <Fact>
@@ -127,7 +131,7 @@ Public Class OtherReportTests
     <Fact>
     Public Sub IssueReturnReportWritesLastMonthsReturnsOnOpening()
         Stock(1, "Cement", 10, "Store A", 350)
-        Returned(1, LastMonth.AddDays(3).ToString("dd-MM-yyyy"), "Tower A", 2)
+        Returned(2, LastMonth.AddDays(3).ToString("dd-MM-yyyy"), "Tower A", 2)
         Dim f As New IssueReportRetu
         f.Show()
         Dim lines = IO.File.ReadAllLines(MonthlyFile("ECC-IssueReturnReport"))
