@@ -397,9 +397,7 @@ Public Class DashBoardSelect
                 cmd = New OleDbCommand(st, cn)
                 cmd.ExecuteNonQuery()
 
-                ' This select list has two columns fewer than the GRN branch's list, and it must
-                ' still fit PurchasePrint's column order.
-                st = "insert into PurchasePrint select m.*,Commodity,Unit,GRNno,Qty,Rate,Amount,GSTRate,LessRate,GSTAmt,LessAmt,NetAmt,Location,SGSTRate,SGSTAmt,Comments  from PurchaseMaster m,PurchaseItem i where (m.PurchaseId=i.PurchaseId) and PO_NO=" & po & " order by Commodity,m.PurchaseId"
+                st = "insert into PurchasePrint select m.*,Commodity,Unit,GRNno,Qty,Rate,Amount,GSTRate,LessRate,GSTAmt,LessAmt,NetAmt,Location,SGSTRate,SGSTAmt,Comments,iGSTRate,iGSTAmt  from PurchaseMaster m,PurchaseItem i where (m.PurchaseId=i.PurchaseId) and PO_NO=" & po & " order by Commodity,m.PurchaseId"
                 cmd = New OleDbCommand(st, cn)
                 cmd.ExecuteNonQuery()
 

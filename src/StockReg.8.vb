@@ -228,9 +228,9 @@ Partial Public Class StockReg
                     ' A GRN with no stock row goes straight to Next and keeps its original
                     ' purchase figures.
                     If DepotFound = 0 Then GoTo l 'Not DepotFound %%%%%%%%%%%%%%%%%%%%%%%%%%
-                    ' Given the insert order in filter, position 7 of Issue_ItemTemp is the
-                    ' IssueQty column.
-                    chllnqty = dsDepo.Tables("cha").Rows(0).Item(7).ToString
+                    ' The GRN's stock is the BalanceQty of its Issue_ItemTemp rows, one for each
+                    ' location it lies at.
+                    chllnqty = dsDepo.Tables("cha").Compute("sum(BalanceQty)", "")
                     ' The less charge is spread over the quantity, and the tax rates are turned
                     ' into amounts on the new total. Example: charge 50 over 10 units with qty 4
                     ' gives 20. Rate 12.5 × 4 gives 50, 5% and 5% add 2.5 each, so net = 50 + 2.5

@@ -39,6 +39,7 @@ Public Class DashboardTests
     <Fact>
     Public Sub PoDashboardListsThePurchasesOfThePoAndAGrnPickShowsItsMovements()
         MovedStock()
+        Exec("update PurchaseItem set iGSTRate=18, iGSTAmt=180")
         Dim menu As New MainMenu
         Click(menu.poBase)
         Assert.Equal({"Empty PO No."}, Messages)
@@ -46,6 +47,7 @@ Public Class DashboardTests
         Click(menu.poBase)
         Dim d = Application.OpenForms.OfType(Of DashBoardSelect).Single
         Assert.Equal("1", d.co1.Text)
+        Assert.Equal({18.0, 180.0}, {d.dg1.Rows(0).Cells("iGSTRate").Value, d.dg1.Rows(0).Cells("iGSTAmt").Value})
         d.gr.SelectedItem = "1"
         Assert.Equal("1", d.co3.Text)
         Assert.Equal(1.0, Balances(d)("Store A"))

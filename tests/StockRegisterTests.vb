@@ -43,13 +43,13 @@ Public Class StockRegisterTests
     End Sub
 
     <Fact>
-    Public Sub StockValuationWritesTheValuationFileAndShowsTheReport()
+    Public Sub StockValuationValuesEachGrnsStockAtAllItsLocations()
         Dim f = Register()
-        f.cnam.Text = "Cement"
-        f.God.Text = "Store A"
+        f.cnam.Text = "NA"
+        f.God.Text = "NA"
         Click(f.Button1)
-        Dim line = Assert.IsType(Of StockAmountGRN)(ShownReport()).Rows.Rows.Cast(Of DataRow).Single
-        Assert.Equal({4.0, 1400.0}, {line("Qty"), line("Amount")})
+        Dim lines = Assert.IsType(Of StockAmountGRN)(ShownReport()).Rows.Rows.Cast(Of DataRow)
+        Assert.Equal({6.0, 2100.0, 8.0, 480.0}, lines.SelectMany(Function(r) {CDbl(r("Qty")), CDbl(r("Amount"))}).ToArray)
         Assert.True(IO.File.Exists(Path.Combine(Folder, "D:\ZALBERA-StockReport.pdf")))
     End Sub
 
