@@ -364,9 +364,9 @@ Partial Class PurchaseReturn
         '
         Me.Label46.AutoSize = true
         Me.Label46.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Underline),System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-        Me.Label46.Location = New System.Drawing.Point(342, 343)
+        Me.Label46.Location = New System.Drawing.Point(300, 343)
         Me.Label46.Name = "Label46"
-        Me.Label46.Size = New System.Drawing.Size(90, 16)
+        Me.Label46.Size = New System.Drawing.Size(132, 16)
         Me.Label46.TabIndex = 5057
         Me.Label46.Text = "Returned Item List"
         Me.Label46.TextAlign = System.Drawing.ContentAlignment.TopCenter
