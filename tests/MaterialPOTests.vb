@@ -45,6 +45,20 @@ Public Class MaterialPOTests
     End Sub
 
     <Fact>
+    Public Sub ALineWithAnEmptyQuantityIsRefusedAndTheSavedLineStays()
+        Dim m = SavedPO("XYZ Steel")
+        AddLine(m, "Cement", "10", "350", "9")
+        m.woiDes.Text = "Steel"
+        m.woiQty.Text = ""
+        Messages.Clear()
+        Click(m.sele)
+        Assert.StartsWith(" Empty Field / Database / Duplicte Value Error ", Messages.Single)
+        Assert.Contains("Data type mismatch in criteria expression.", Messages.Single)
+        Assert.Equal(1, Query("select * from Material_PO_Item").Rows.Count)
+        Assert.Equal({"Cement"}, m.dg1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(1).Value).ToArray)
+    End Sub
+
+    <Fact>
     Public Sub PicksALineAndDeletesIt()
         Dim m = SavedPO("XYZ Steel")
         AddLine(m, "Cement", "10", "350", "9")

@@ -133,7 +133,11 @@ Namespace Global.System.Data.OleDb
 
         Public Function ExecuteNonQuery() As Integer
             Using command = Prepare()
-                Return command.ExecuteNonQuery()
+                Try
+                    Return command.ExecuteNonQuery()
+                Catch ex As SqliteException When ex.Message.Contains("CHECK constraint failed")
+                    Throw New InvalidOperationException("Data type mismatch in criteria expression.", ex)
+                End Try
             End Using
         End Function
 
@@ -192,6 +196,10 @@ Namespace Global.System.Data.OleDb
             registered = True
         End Sub
 
+        ' Jet refuses a value that does not read as a number in a number column. SQLite applies
+        ' the column's affinity before the check, so text such as "10" is stored as the number.
+        Private Const NumberOnly As String = " CHECK (typeof($1) in ('integer', 'real', 'null'))"
+
         ' Rewrites the parts outside string literals and [names].
         Public Function Translate(sql As String, parameterCount As Integer) As String
             Dim sb As New StringBuilder
@@ -233,8 +241,8 @@ Namespace Global.System.Data.OleDb
             ElseIf Regex.IsMatch(result, "^\s*create\s+table\s", RegexOptions.IgnoreCase) Then
                 result = Regex.Replace(result, "\b(text|memo|varchar|char)\b(\s*\(\s*\d+\s*\))?", "TEXT COLLATE NOCASE", RegexOptions.IgnoreCase)
                 result = Regex.Replace(result, "\bcounter\b", "INTEGER PRIMARY KEY AUTOINCREMENT", RegexOptions.IgnoreCase)
-                result = Regex.Replace(result, "\b(long|integer|int)\b(?!\s+PRIMARY KEY AUTOINCREMENT)", "INT", RegexOptions.IgnoreCase)
-                result = Regex.Replace(result, "\b(number|double|single|currency)\b", "REAL", RegexOptions.IgnoreCase)
+                result = Regex.Replace(result, "(\w+|\[[^\]]+\])\s+(long|integer|int)\b(?!\s+PRIMARY KEY AUTOINCREMENT)", "$1 INT" & NumberOnly, RegexOptions.IgnoreCase)
+                result = Regex.Replace(result, "(\w+|\[[^\]]+\])\s+(number|double|single|currency)\b", "$1 REAL" & NumberOnly, RegexOptions.IgnoreCase)
                 result = Regex.Replace(result, "\bdatetime\b", "TEXT COLLATE NOCASE", RegexOptions.IgnoreCase)
             End If
             Return result
