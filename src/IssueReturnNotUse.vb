@@ -76,6 +76,7 @@ Public Class IssueReturnNotUse
         If (e.KeyCode < 48 Or e.KeyCode > 57) And (e.KeyCode < 96 Or e.KeyCode > 105) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Enter And e.KeyCode <> Keys.OemPeriod And e.KeyCode <> Keys.Decimal Then
             MsgBox("Enter A Number")
             qty.Text = ""
+            e.SuppressKeyPress = True
         End If
         If e.KeyCode = Keys.Enter Then
             rem1.Focus()
@@ -368,9 +369,9 @@ Public Class IssueReturnNotUse
         If ss = "" Or cno.Items.Count = 0 Then
             Exit Sub
         End If
-        w = CInt(ss)
+        If Not Integer.TryParse(ss, w) Then Exit Sub
         ' i < 1 covers both the first item and a value not in the list (-1).
-        i = cno.Items.IndexOf(w)
+        i = cno.FindStringExact(CStr(w))
         If i < 1 Then Exit Sub
         i = i - 1
         cno.Text = cno.Items.Item(i)
@@ -386,9 +387,9 @@ Public Class IssueReturnNotUse
         If ss = "" Then
             i = 0
         Else
-            w = CInt(ss)
+            If Not Integer.TryParse(ss, w) Then Exit Sub
             ' A value not in the list gives -1, so the step below lands on the first item.
-            i = cno.Items.IndexOf(w)
+            i = cno.FindStringExact(CStr(w))
             If i = cno.Items.Count - 1 Then Exit Sub
             i = i + 1
         End If
@@ -492,9 +493,10 @@ Public Class IssueReturnNotUse
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim i, j As Integer
         Dim missing As Object
+        Dim app As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             missing = System.Reflection.Missing.Value
-            Dim app As New Microsoft.Office.Interop.Excel.Application
+            app = New Microsoft.Office.Interop.Excel.Application
             Dim book As Microsoft.Office.Interop.Excel.Workbook = app.Workbooks.Add(missing)
             Dim sheet As Microsoft.Office.Interop.Excel.Worksheet = CType(book.Sheets("sheet1"), Microsoft.Office.Interop.Excel.Worksheet)
 
@@ -518,7 +520,7 @@ Public Class IssueReturnNotUse
                 Next
             Next
             sheet.Cells.EntireColumn.AutoFit()
-            sheet.SaveAs("report.xls", missing, missing, missing, missing, missing, missing, missing, missing, missing)
+            sheet.SaveAs(IO.Path.GetFullPath("report.xls"), missing, missing, missing, missing, missing, missing, missing, missing, missing)
             book.Close(missing, missing, missing)
 
 
@@ -526,10 +528,15 @@ Public Class IssueReturnNotUse
             releaseObject(app)
             releaseObject(book)
             releaseObject(sheet)
+            app = Nothing
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-
+            If app IsNot Nothing Then
+                app.DisplayAlerts = False
+                app.Quit()
+            End If
+            MsgBox(" Excel Export Error " & ex.ToString)
         End Try
     End Sub
     Private Sub poItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
