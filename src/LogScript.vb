@@ -53,6 +53,7 @@ Public Class LogScript
                 cNo.Items.Add(ds1.Tables("cha").Rows(I).Item(0).ToString)
             Next
         Catch ex As Exception
+            MsgBox(" Load Error" & ex.ToString)
         End Try
 
     End Sub
@@ -104,6 +105,7 @@ Public Class LogScript
         dg2.DataSource = ds1
         cNo.Text = ""
         cuna.Text = ""
+        cdat.Text = ""
         ctim.Text = ""
         cloc.Text = ""
         cbut.Text = ""
@@ -139,6 +141,8 @@ Public Class LogScript
             dg2.Columns(0).Width = 50
 
         Catch ex As Exception
+            co2.Text = ""
+            MsgBox(" Query Error" & ex.ToString)
 
         End Try
     End Sub
