@@ -36,6 +36,7 @@ Partial Public Class Material_PO
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Dim tx As OleDbTransaction = Nothing
         Try
             Dim ds As DataSet
 
@@ -61,16 +62,21 @@ Partial Public Class Material_PO
             ' An update is a delete followed by a fresh insert of the whole header, using the same
             ' column layout as SAVE.
             st = "DELETE FROM Material_PO_Master WHERE po_NO=?"
+            tx = cn.BeginTransaction()
             cmd = New OleDbCommand(st, cn)
+            cmd.Transaction = tx
             cmd.Parameters.AddWithValue("?", po_no.Text)
             cmd.ExecuteNonQuery()
 
             qu = "insert into Material_PO_Master values(?,?,?,?,?,?,?,?,?,?,?,?,?,'',?,'',?,'','n',?,?)"
             cmd = New OleDbCommand(qu, cn)
+            cmd.Transaction = tx
             For Each v As String In New String() {po_no.Text, po_Date.Text, woVen.Text, woAdd.Text, woDti.Text, woSref.Text, woPterm.Text, woDelCha.Text, woInsp.Text, woSit.Text, woGst.Text, woSecDep.Text, woGterm.Text, woBond.Text, RefNo.Text, uuid & "[" & uuname & "]", CStr(Now.Date)}
                 cmd.Parameters.AddWithValue("?", v)
             Next
             cmd.ExecuteNonQuery()
+            tx.Commit()
+            tx = Nothing
 
             Dim poNum As Long
             ' Items are reloaded only for a numeric PO number. Formatting it with the invariant
@@ -83,6 +89,7 @@ Partial Public Class Material_PO
 
 
         Catch ex As Exception
+            If tx IsNot Nothing Then tx.Rollback()
             MsgBox(" Empty Field / Database / Duplicte Value Error " + ex.ToString)
         Finally
             cn.Close()

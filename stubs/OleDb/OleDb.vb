@@ -72,6 +72,10 @@ Namespace Global.System.Data.OleDb
             Close()
         End Sub
 
+        Public Function BeginTransaction() As OleDbTransaction
+            Return New OleDbTransaction(Lite.BeginTransaction())
+        End Function
+
         Public Function GetSchema(collectionName As String) As DataTable
             Dim table As New DataTable("Tables")
             For Each name In {"TABLE_CATALOG", "TABLE_SCHEMA", "TABLE_NAME", "TABLE_TYPE"}
@@ -85,6 +89,22 @@ Namespace Global.System.Data.OleDb
             End Using
             Return table
         End Function
+    End Class
+
+    Public Class OleDbTransaction
+        Private ReadOnly lite As SqliteTransaction
+
+        Friend Sub New(lite As SqliteTransaction)
+            Me.lite = lite
+        End Sub
+
+        Public Sub Commit()
+            lite.Commit()
+        End Sub
+
+        Public Sub Rollback()
+            lite.Rollback()
+        End Sub
     End Class
 
     Public Class OleDbParameter
@@ -105,6 +125,7 @@ Namespace Global.System.Data.OleDb
     Public Class OleDbCommand
         Public Property CommandText As String
         Public Property Connection As OleDbConnection
+        Public Property Transaction As OleDbTransaction
         Public ReadOnly Property Parameters As New OleDbParameterCollection
 
         Public Sub New()
