@@ -249,12 +249,13 @@ Partial Public Class Material_PO
     End Sub
 
     Private Sub excelCon_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles excelCon.Click
+        Dim xlApp As excel.Application = Nothing
         Try
 
             Dim NullVal As Object = System.Reflection.Missing.Value
 
             'opens Excel through a reference to a generic Application object 
-            Dim xlApp As New excel.Application
+            xlApp = New excel.Application
             Dim xlbook As excel.Workbook = xlApp.Workbooks.Add(NullVal)
             Dim xlSheet1 As excel.Worksheet = xlbook.Sheets("sheet1")
 
@@ -288,9 +289,9 @@ Partial Public Class Material_PO
             Next
 
             xlSheet1.Cells.EntireColumn.AutoFit()
-            ' A bare file name: Excel saves it in its own default folder, and the launch below
-            ' opens it by the same name.
-            xlSheet1.SaveAs("report.xls")
+            ' The full path in the working folder is given, so Excel saves it there and the launch
+            ' below opens the same file.
+            xlSheet1.SaveAs(Path.GetFullPath("report.xls"))
             xlbook.Close()
             xlApp.Quit()
 
@@ -299,9 +300,17 @@ Partial Public Class Material_PO
             releaseObject(xlSheet1)
 
             MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            Process.Start("excel.Exe", """" & Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-
+            If xlApp IsNot Nothing Then
+                Try
+                    xlApp.DisplayAlerts = False
+                    xlApp.Quit()
+                Catch
+                End Try
+                releaseObject(xlApp)
+            End If
+            MsgBox("Excel Export Error " + ex.ToString)
         End Try
 
     End Sub
@@ -349,7 +358,7 @@ Partial Public Class Material_PO
         Try
 
 
-            st = "select distinct mPO_NO from Material_PO_Master"
+            st = "select distinct PO_NO from Material_PO_Master"
             adp = New OleDbDataAdapter(st, cn)
             ds1 = New DataSet
             r = adp.Fill(ds1, "bill")
@@ -506,7 +515,10 @@ Partial Public Class Material_PO
     ''' Also runs when the amount box is clicked. Example: qty 2.5 at rate 40.2 gives 100.50.
     ''' </summary>
     Private Sub woiUpri_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles woiAmt.Click, woiUpri.Leave
-        woiAmt.Text = Format(CDbl(woiQty.Text) * 1 * CDbl(woiUpri.Text), "0.00")
+        Try
+            woiAmt.Text = Format(CDbl(woiQty.Text) * 1 * CDbl(woiUpri.Text), "0.00")
+        Catch ex As InvalidCastException
+        End Try
 
     End Sub
 

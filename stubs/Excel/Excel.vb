@@ -6,6 +6,7 @@ Imports System.IO
 Namespace Global.Microsoft.Office.Interop.Excel
     Public Class Application
         Public ReadOnly Property Workbooks As New Workbooks
+        Public Property DisplayAlerts As Boolean = True
 
         Public Sub Quit()
         End Sub
