@@ -26,11 +26,12 @@ Partial Public Class PurchaseReturn
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim xlApp As excel.Application = Nothing
         Try
             Dim i, j As Integer
             Dim misval As Object
             misval = System.Reflection.Missing.Value
-            Dim xlApp As New excel.Application
+            xlApp = New excel.Application
             Dim xlWb As excel.Workbook = xlApp.Workbooks.Add(misval)
             Dim xlws As excel.Worksheet = xlWb.Sheets("sheet1")
             For j = 0 To dg1.ColumnCount - 1
@@ -58,7 +59,8 @@ Partial Public Class PurchaseReturn
                 Next
             Next
             xlws.Cells.EntireColumn.AutoFit()
-            xlws.SaveAs("report.xls")
+            Dim fileName As String = System.IO.Path.GetFullPath("report.xls")
+            xlws.SaveAs(fileName)
             xlWb.Close()
             xlApp.Quit()
 
@@ -68,8 +70,17 @@ Partial Public Class PurchaseReturn
             releaseObject(xlWb)
             releaseObject(xlws)
             MsgBox("You can find the file report.xls")
-            Process.Start("excel.Exe", "report.xls")
+            Process.Start("excel.Exe", """" & fileName & """")
         Catch ex As Exception
+            If xlApp IsNot Nothing Then
+                Try
+                    xlApp.DisplayAlerts = False
+                    xlApp.Quit()
+                Catch
+                End Try
+                releaseObject(xlApp)
+            End If
+            MsgBox("  Excel Export Error " & ex.ToString)
         End Try
 
     End Sub
