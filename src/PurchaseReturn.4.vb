@@ -3,22 +3,26 @@ Partial Public Class PurchaseReturn
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         st = "select Commodity,sum(Qty) as Quantity,Avg(Rate) as AvgRate,sum(Amount) as TotalAmount  from PurchaseItem ii,PurchaseMaster mm where mm.PurchaseId=ii.PurchaseId and  cdate(Purchase_Date) between cdate('" & Me.dp1.Text & "') and cdate('" & Me.dp2.Text & "') group by Commodity  order by 1"
-        If cn.State = ConnectionState.Closed Then cn.Open()
-        ' The scratch table is cleared before the commodity summary is written into it.
-        st = "delete from RateAmtTemp"
-        cmd = New OleDb.OleDbCommand(st, cn)
-        cmd.ExecuteNonQuery()
-        st = "insert into RateAmtTemp(iName,Title,Note3,Charge,Remark,LoadingRate,Qty,Rate,Amount,Note1,Note2) select Commodity,mm.Purchase_Date,Unit,ii.PurchaseId,Buyer,format(GSTAmt+SGSTAmt,'0.00') as GstAmount,format(Qty,'0.000') as qt,format(Rate,'0.00') as ra,NetAmt,ChallanDetails,Vehicle  from PurchaseMaster mm,PurchaseItem ii where mm.PurchaseId=ii.PurchaseId and cdate(Purchase_Date) between cdate('" & Me.dp1.Text & "') and cdate('" & Me.dp2.Text & "')"
-        ' One row per commodity holds the summed quantity, the average rate and the summed amount
-        ' over the date range.
-        st = "insert into RateAmtTemp(iName,Qty,Rate,Amount) select Commodity,sum(Qty) as Quantity,Avg(Rate) as AvgRate,sum(Amount) as TotalAmount  from PurchaseItem ii,PurchaseMaster mm where mm.PurchaseId=ii.PurchaseId and  cdate(Purchase_Date) between cdate('" & Me.dp1.Text & "') and cdate('" & Me.dp2.Text & "') group by Commodity  order by 1"
-        cmd = New OleDb.OleDbCommand(st, cn)
-        cmd.ExecuteNonQuery()
-        ' Every row is stamped with the report title and the range text that the printed report
-        ' shows.
-        st = "update RateAmtTemp set ToDate='Purchase Report',FromDate='" & Me.dp1.Text & " To " & Me.dp2.Text & "'"
-        cmd = New OleDb.OleDbCommand(st, cn)
-        cmd.ExecuteNonQuery()
+        Try
+            If cn.State = ConnectionState.Closed Then cn.Open()
+            ' The scratch table is cleared before the commodity summary is written into it.
+            st = "delete from RateAmtTemp"
+            cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.ExecuteNonQuery()
+            st = "insert into RateAmtTemp(iName,Title,Note3,Charge,Remark,LoadingRate,Qty,Rate,Amount,Note1,Note2) select Commodity,mm.Purchase_Date,Unit,ii.PurchaseId,Buyer,format(GSTAmt+SGSTAmt,'0.00') as GstAmount,format(Qty,'0.000') as qt,format(Rate,'0.00') as ra,NetAmt,ChallanDetails,Vehicle  from PurchaseMaster mm,PurchaseItem ii where mm.PurchaseId=ii.PurchaseId and cdate(Purchase_Date) between cdate('" & Me.dp1.Text & "') and cdate('" & Me.dp2.Text & "')"
+            ' One row per commodity holds the summed quantity, the average rate and the summed amount
+            ' over the date range.
+            st = "insert into RateAmtTemp(iName,Qty,Rate,Amount) select Commodity,sum(Qty) as Quantity,Avg(Rate) as AvgRate,sum(Amount) as TotalAmount  from PurchaseItem ii,PurchaseMaster mm where mm.PurchaseId=ii.PurchaseId and  cdate(Purchase_Date) between cdate('" & Me.dp1.Text & "') and cdate('" & Me.dp2.Text & "') group by Commodity  order by 1"
+            cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.ExecuteNonQuery()
+            ' Every row is stamped with the report title and the range text that the printed report
+            ' shows.
+            st = "update RateAmtTemp set ToDate='Purchase Report',FromDate='" & Me.dp1.Text & " To " & Me.dp2.Text & "'"
+            cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.ExecuteNonQuery()
+        Finally
+            cn.Close()
+        End Try
 
         Type = "PurchDetail-3"
         stPrint = "select * from RateAmtTemp order by iName"
@@ -191,7 +195,7 @@ Partial Public Class PurchaseReturn
             cmd.Parameters.AddWithValue("?", Me.comm2.Text)
             cmd.Parameters.AddWithValue("?", Me.sit.Text)
             r = cmd.ExecuteNonQuery
-            MsgBox("Successfully Deleted.")
+            If r = 0 Then MsgBox("No Posting Found.") Else MsgBox("Successfully Deleted.")
             showPost_Click(sender, e)
         Catch ex As Exception
             MsgBox("Improper Data. " & Environment.NewLine & ex.ToString)
