@@ -85,7 +85,7 @@ Partial Public Class PurchaseReturn
             For i = 0 To r - 1
 
                 ' Column 3 is read as GRNno; an empty or non-numeric value makes CLng throw,
-                ' ending the loop with no message shown.
+                ' ending the loop, which the Catch below reports.
                 g = CLng(ds1.Tables("cha").Rows(i)(3).ToString)
 
                 ' DBNull.ToString returns "", so this catches both NULL and empty IGST rates in
@@ -109,7 +109,7 @@ Partial Public Class PurchaseReturn
 
 
         Catch ex As Exception
-
+            MsgBox("Update stopped. Updated=" & c & " " + ex.ToString)
         Finally
             cn.Close()
         End Try
