@@ -61,7 +61,9 @@ Partial Public Class PurchaseRice
                         cmd = New OleDbCommand(st, cn)
                         cmd.Parameters.AddWithValue("@p1", fAmt.Text)
                         cmd.Parameters.AddWithValue("@p2", vno.Text)
-                        cmd.ExecuteNonQuery()
+                        If cmd.ExecuteNonQuery() = 0 Then
+                            Throw
+                        End If
                     End Try
                 End If
             Else
@@ -86,7 +88,9 @@ Partial Public Class PurchaseRice
                         cmd = New OleDbCommand(st, cn)
                         cmd.Parameters.AddWithValue("@p1", fAmt.Text)
                         cmd.Parameters.AddWithValue("@p2", vno.Text)
-                        cmd.ExecuteNonQuery()
+                        If cmd.ExecuteNonQuery() = 0 Then
+                            Throw
+                        End If
                     End Try
                 End If
             End If
@@ -140,9 +144,9 @@ Partial Public Class PurchaseRice
         Catch ex1 As Exception
         End Try
         Try
-            ' Long drops the fraction. For example, 100.50 + 18.09 - 0 = 118.59 is stored as 119,
-            ' which shows as "119.00".
-            Dim netI As Long = 0
+            ' Double keeps the fraction. For example, 100.50 + 18.09 - 0 = 118.59 shows as
+            ' "118.59".
+            Dim netI As Double = 0
             netI = amt.Text + 0 + ttax.Text + 0 - less.Text
             net.Text = Format(netI, "0.00")
         Catch ex1 As Exception
@@ -374,29 +378,33 @@ Partial Public Class PurchaseRice
     End Sub
     Private Sub Button7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button7.Click
         st = "select Commodity,sum(Qty) as Quantity,Avg(Rate) as AvgRate,sum(Amount) as TotalAmount  from PurchaseItem ii,PurchaseMaster mm where mm.PurchaseId=ii.PurchaseId and  cdate(Purchase_Date) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "') group by Commodity  order by 1"
-        If cn.State = ConnectionState.Closed Then
-            cn.Open()
-        End If
-        ' RateAmtTemp is a shared scratch table that every report empties first, so it only ever
-        ' holds one report's rows.
-        st = "delete from RateAmtTemp"
-        cmd = New OleDbCommand(st, cn)
-        cmd.ExecuteNonQuery()
+        Try
+            If cn.State = ConnectionState.Closed Then
+                cn.Open()
+            End If
+            ' RateAmtTemp is a shared scratch table that every report empties first, so it only ever
+            ' holds one report's rows.
+            st = "delete from RateAmtTemp"
+            cmd = New OleDbCommand(st, cn)
+            cmd.ExecuteNonQuery()
 
-        'Purchase Report       
-        st = "insert into RateAmtTemp(iName,Title,Note3,Charge,Remark,LoadingRate,Qty,Rate,Amount,Note1,Note2) select Commodity,mm.Purchase_Date,Unit,ii.PurchaseId,Buyer,format(GSTAmt+SGSTAmt,'0.00') as GstAmount,format(Qty,'0.000') as qt,format(Rate,'0.00') as ra,NetAmt,ChallanDetails,Vehicle  from PurchaseMaster mm,PurchaseItem ii where mm.PurchaseId=ii.PurchaseId and cdate(Purchase_Date) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')"
-        ' Groups by commodity. AvgRate is the plain mean of the item rates and is not weighted by
-        ' Qty.
-        st = "insert into RateAmtTemp(iName,Qty,Rate,Amount) select Commodity,sum(Qty) as Quantity,Avg(Rate) as AvgRate,sum(Amount) as TotalAmount  from PurchaseItem ii,PurchaseMaster mm where mm.PurchaseId=ii.PurchaseId and  cdate(Purchase_Date) between cdate(?) and cdate(?) group by Commodity  order by 1"
-        cmd = New OleDbCommand(st, cn)
-        cmd.Parameters.AddWithValue("@p1", dp1.Text)
-        cmd.Parameters.AddWithValue("@p2", dp2.Text)
-        cmd.ExecuteNonQuery()
-        ' Every row gets the same heading and date-range text for the printed report.
-        st = "update RateAmtTemp set ToDate='Purchase Report',FromDate=?"
-        cmd = New OleDbCommand(st, cn)
-        cmd.Parameters.AddWithValue("@p1", dp1.Text & " To " & dp2.Text)
-        cmd.ExecuteNonQuery()
+            'Purchase Report       
+            st = "insert into RateAmtTemp(iName,Title,Note3,Charge,Remark,LoadingRate,Qty,Rate,Amount,Note1,Note2) select Commodity,mm.Purchase_Date,Unit,ii.PurchaseId,Buyer,format(GSTAmt+SGSTAmt,'0.00') as GstAmount,format(Qty,'0.000') as qt,format(Rate,'0.00') as ra,NetAmt,ChallanDetails,Vehicle  from PurchaseMaster mm,PurchaseItem ii where mm.PurchaseId=ii.PurchaseId and cdate(Purchase_Date) between cdate('" & dp1.Text & "') and cdate('" & dp2.Text & "')"
+            ' Groups by commodity. AvgRate is the plain mean of the item rates and is not weighted by
+            ' Qty.
+            st = "insert into RateAmtTemp(iName,Qty,Rate,Amount) select Commodity,sum(Qty) as Quantity,Avg(Rate) as AvgRate,sum(Amount) as TotalAmount  from PurchaseItem ii,PurchaseMaster mm where mm.PurchaseId=ii.PurchaseId and  cdate(Purchase_Date) between cdate(?) and cdate(?) group by Commodity  order by 1"
+            cmd = New OleDbCommand(st, cn)
+            cmd.Parameters.AddWithValue("@p1", dp1.Text)
+            cmd.Parameters.AddWithValue("@p2", dp2.Text)
+            cmd.ExecuteNonQuery()
+            ' Every row gets the same heading and date-range text for the printed report.
+            st = "update RateAmtTemp set ToDate='Purchase Report',FromDate=?"
+            cmd = New OleDbCommand(st, cn)
+            cmd.Parameters.AddWithValue("@p1", dp1.Text & " To " & dp2.Text)
+            cmd.ExecuteNonQuery()
+        Finally
+            cn.Close()
+        End Try
 
         Module1.Type = "PurchDetail-3"
         stPrint = "select * from RateAmtTemp order by iName"

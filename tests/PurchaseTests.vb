@@ -52,6 +52,14 @@ Public Class PurchaseTests
     End Sub
 
     <Fact>
+    Public Sub ALineKeepsThePaiseOfItsNetAmount()
+        Dim p = DirectPurchase("ABC Traders")
+        p.IGSTamt.Text = "18.09"
+        AddLine(p, "Steel", "2.5", "40.2", "Store A")
+        Assert.Equal(118.59, CDbl(Query("select NetAmt from PurchaseItem").Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub ALineWithoutQuantityIsRefused()
         Dim p = DirectPurchase("ABC Traders")
         AddLine(p, "Cement", "", "350", "Store A")
