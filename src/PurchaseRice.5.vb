@@ -181,7 +181,11 @@ Partial Public Class PurchaseRice
                 Return
             End If
             ' Cells 0 to 2 match the Commodity, Location, Qty order of showPost's select. After a
-            ' PO selection, dg2 holds Material_PO_item columns in this order instead.
+            ' PO selection, dg2 holds Material_PO_item columns, so the double click is refused.
+            If dg2.ColumnCount <> 3 OrElse dg2.Columns(0).Name <> "Commodity" OrElse dg2.Columns(1).Name <> "Location" OrElse dg2.Columns(2).Name <> "Qty" Then
+                MsgBox("Selection is wrong. Show posted items first.")
+                Return
+            End If
             comm2.Text = dg2.Rows(e.RowIndex).Cells(0).Value.ToString
             sit.Text = dg2.Rows(e.RowIndex).Cells(1).Value.ToString
             posQ.Text = dg2.Rows(e.RowIndex).Cells(2).Value.ToString
