@@ -166,8 +166,8 @@ Partial Public Class PurchaseRice
     End Sub
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        Dim cnt As Integer = 0
         Try
-            Dim cnt As Integer = 0
             Dim jn As Long
             If cn.State = ConnectionState.Closed Then cn.Open()
             st = "select * from PurchaseItem"
@@ -176,7 +176,7 @@ Partial Public Class PurchaseRice
             r = adp.Fill(ds1, "cha")
             For i As Integer = 0 To r - 1 Step 1
                 ' Column 3 holds the GRN number. A value that cannot convert to Long throws, and
-                ' the empty Catch ends the whole pass without a message.
+                ' the Catch ends the whole pass and shows the error with the count so far.
                 jn = ds1.Tables("cha").Rows(i).Item(3).ToString
                 ' A null value gives an empty string here, so rows with nothing in column 16 are
                 ' selected.
@@ -192,6 +192,7 @@ Partial Public Class PurchaseRice
             Next
             MsgBox(" Successfully Updated=" & cnt)
         Catch ex As Exception
+            MsgBox(ex.Message & Environment.NewLine & " Successfully Updated=" & cnt)
 
         Finally
             cn.Close()
