@@ -30,14 +30,12 @@ Public Class SetDocumentChall
             pic1.Image = Nothing
             If IO.File.Exists(f) Then
                 Dim img As Image = Image.FromFile(f)
-                System.Windows.Forms.Clipboard.SetImage(img)
-                img = Nothing
-                Dim iData As System.Windows.Forms.IDataObject
                 Dim oBitMap As Image
-                iData = System.Windows.Forms.Clipboard.GetDataObject()
-                oBitMap = CType(iData.GetData(GetType(System.Drawing.Bitmap)), Image)
+                oBitMap = New Bitmap(img)
+                img.Dispose()
                 pic1.Image = oBitMap
                 pic1.Image = Nothing
+                oBitMap.Dispose()
                 ' Overwrite is True, so picking a new scan replaces the old one for this slot
                 ' without asking.
                 IO.File.Copy(f, Application.StartupPath & "\Photo\" & bno & "-Document1.jpg", True)
@@ -67,14 +65,12 @@ Public Class SetDocumentChall
             pic2.Image = Nothing
             If IO.File.Exists(f) Then
                 Dim img As Image = Image.FromFile(f)
-                System.Windows.Forms.Clipboard.SetImage(img)
-                img = Nothing
-                Dim iData As System.Windows.Forms.IDataObject
                 Dim oBitMap As Image
-                iData = System.Windows.Forms.Clipboard.GetDataObject()
-                oBitMap = CType(iData.GetData(GetType(System.Drawing.Bitmap)), Image)
+                oBitMap = New Bitmap(img)
+                img.Dispose()
                 pic2.Image = oBitMap
                 pic2.Image = Nothing
+                oBitMap.Dispose()
                 IO.File.Copy(f, Application.StartupPath & "\Photo\" & bno & "-Document2.jpg", True)
                 pic2.SizeMode = PictureBoxSizeMode.Zoom
                 pic2.Load(Application.StartupPath & "\Photo\" & bno & "-Document2.jpg")
@@ -98,14 +94,12 @@ Public Class SetDocumentChall
             pic3.Image = Nothing
             If IO.File.Exists(f) Then
                 Dim img As Image = Image.FromFile(f)
-                System.Windows.Forms.Clipboard.SetImage(img)
-                img = Nothing
-                Dim iData As System.Windows.Forms.IDataObject
                 Dim oBitMap As Image
-                iData = System.Windows.Forms.Clipboard.GetDataObject()
-                oBitMap = CType(iData.GetData(GetType(System.Drawing.Bitmap)), Image)
+                oBitMap = New Bitmap(img)
+                img.Dispose()
                 pic3.Image = oBitMap
                 pic3.Image = Nothing
+                oBitMap.Dispose()
                 IO.File.Copy(f, Application.StartupPath & "\Photo\" & bno & "-Document3.jpg", True)
                 pic3.SizeMode = PictureBoxSizeMode.Zoom
                 pic3.Load(Application.StartupPath & "\Photo\" & bno & "-Document3.jpg")
@@ -130,14 +124,12 @@ Public Class SetDocumentChall
             pic4.Image = Nothing
             If IO.File.Exists(f) Then
                 Dim img As Image = Image.FromFile(f)
-                System.Windows.Forms.Clipboard.SetImage(img)
-                img = Nothing
-                Dim iData As System.Windows.Forms.IDataObject
                 Dim oBitMap As Image
-                iData = System.Windows.Forms.Clipboard.GetDataObject()
-                oBitMap = CType(iData.GetData(GetType(System.Drawing.Bitmap)), Image)
+                oBitMap = New Bitmap(img)
+                img.Dispose()
                 pic4.Image = oBitMap
                 pic4.Image = Nothing
+                oBitMap.Dispose()
                 IO.File.Copy(f, Application.StartupPath & "\Photo\" & bno & "-Document4.jpg", True)
                 pic4.SizeMode = PictureBoxSizeMode.Zoom
                 pic4.Load(Application.StartupPath & "\Photo\" & bno & "-Document4.jpg")
@@ -161,14 +153,12 @@ Public Class SetDocumentChall
             pic5.Image = Nothing
             If IO.File.Exists(f) Then
                 Dim img As Image = Image.FromFile(f)
-                System.Windows.Forms.Clipboard.SetImage(img)
-                img = Nothing
-                Dim iData As System.Windows.Forms.IDataObject
                 Dim oBitMap As Image
-                iData = System.Windows.Forms.Clipboard.GetDataObject()
-                oBitMap = CType(iData.GetData(GetType(System.Drawing.Bitmap)), Image)
+                oBitMap = New Bitmap(img)
+                img.Dispose()
                 pic5.Image = oBitMap
                 pic5.Image = Nothing
+                oBitMap.Dispose()
                 IO.File.Copy(f, Application.StartupPath & "\Photo\" & bno & "-Document5.jpg", True)
                 pic5.SizeMode = PictureBoxSizeMode.Zoom
                 pic5.Load(Application.StartupPath & "\Photo\" & bno & "-Document5.jpg")
@@ -192,14 +182,12 @@ Public Class SetDocumentChall
             pic6.Image = Nothing
             If IO.File.Exists(f) Then
                 Dim img As Image = Image.FromFile(f)
-                System.Windows.Forms.Clipboard.SetImage(img)
-                img = Nothing
-                Dim iData As System.Windows.Forms.IDataObject
                 Dim oBitMap As Image
-                iData = System.Windows.Forms.Clipboard.GetDataObject()
-                oBitMap = CType(iData.GetData(GetType(System.Drawing.Bitmap)), Image)
+                oBitMap = New Bitmap(img)
+                img.Dispose()
                 pic6.Image = oBitMap
                 pic6.Image = Nothing
+                oBitMap.Dispose()
                 IO.File.Copy(f, Application.StartupPath & "\Photo\" & bno & "-Document6.jpg", True)
                 pic6.SizeMode = PictureBoxSizeMode.Zoom
                 pic6.Load(Application.StartupPath & "\Photo\" & bno & "-Document6.jpg")
@@ -229,18 +217,19 @@ Public Class SetDocumentChall
 
 #Region "REMOVE"
     ''' <summary>
-    ''' Clears slot 1 and deletes its file. When the box holds no image, Dispose throws at once and
-    ''' the empty Catch ends the handler, so the file is left in place.
+    ''' Clears slot 1 and deletes its file. When the box holds no image, only the file is deleted;
+    ''' any error is shown to the user.
     ''' </summary>
     Private Sub dele1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dele1.Click
         Try
             ' Must come before the delete, because an image from Image.FromFile holds its file
             ' open.
-            pic1.Image.Dispose()
+            If pic1.Image IsNot Nothing Then pic1.Image.Dispose()
             pic1.Image = Nothing
             IO.File.Delete(Application.StartupPath & "\Photo\" & bno & "-Document1.jpg")
-            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Document1.jpg")
+            If IO.File.Exists(Application.StartupPath & "\Photo\" & bno & "-Document1.jpg") Then My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Document1.jpg")
         Catch ex As Exception
+            MsgBox(ex.ToString)
 
         End Try
     End Sub
@@ -250,11 +239,12 @@ Public Class SetDocumentChall
     ''' </summary>
     Private Sub dele2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dele2.Click
         Try
-            pic2.Image.Dispose()
+            If pic2.Image IsNot Nothing Then pic2.Image.Dispose()
             pic2.Image = Nothing
             IO.File.Delete(Application.StartupPath & "\Photo\" & bno & "-Document2.jpg")
-            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Document2.jpg")
+            If IO.File.Exists(Application.StartupPath & "\Photo\" & bno & "-Document2.jpg") Then My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Document2.jpg")
         Catch ex As Exception
+            MsgBox(ex.ToString)
 
         End Try
     End Sub
@@ -264,11 +254,12 @@ Public Class SetDocumentChall
     ''' </summary>
     Private Sub dele3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dele3.Click
         Try
-            pic3.Image.Dispose()
+            If pic3.Image IsNot Nothing Then pic3.Image.Dispose()
             pic3.Image = Nothing
             IO.File.Delete(Application.StartupPath & "\Photo\" & bno & "-Document3.jpg")
-            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Document3.jpg")
+            If IO.File.Exists(Application.StartupPath & "\Photo\" & bno & "-Document3.jpg") Then My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Document3.jpg")
         Catch ex As Exception
+            MsgBox(ex.ToString)
 
         End Try
 
@@ -279,11 +270,12 @@ Public Class SetDocumentChall
     ''' </summary>
     Private Sub dele4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dele4.Click
         Try
-            pic4.Image.Dispose()
+            If pic4.Image IsNot Nothing Then pic4.Image.Dispose()
             pic4.Image = Nothing
             IO.File.Delete(Application.StartupPath & "\Photo\" & bno & "-Document4.jpg")
-            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Document4.jpg")
+            If IO.File.Exists(Application.StartupPath & "\Photo\" & bno & "-Document4.jpg") Then My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Document4.jpg")
         Catch ex As Exception
+            MsgBox(ex.ToString)
 
         End Try
     End Sub
@@ -293,11 +285,12 @@ Public Class SetDocumentChall
     ''' </summary>
     Private Sub dele5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dele5.Click
         Try
-            pic5.Image.Dispose()
+            If pic5.Image IsNot Nothing Then pic5.Image.Dispose()
             pic5.Image = Nothing
             IO.File.Delete(Application.StartupPath & "\Photo\" & bno & "-Document5.jpg")
-            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Document5.jpg")
+            If IO.File.Exists(Application.StartupPath & "\Photo\" & bno & "-Document5.jpg") Then My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Document5.jpg")
         Catch ex As Exception
+            MsgBox(ex.ToString)
 
         End Try
     End Sub
@@ -307,11 +300,12 @@ Public Class SetDocumentChall
     ''' </summary>
     Private Sub dele6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dele6.Click
         Try
-            pic6.Image.Dispose()
+            If pic6.Image IsNot Nothing Then pic6.Image.Dispose()
             pic6.Image = Nothing
             IO.File.Delete(Application.StartupPath & "\Photo\" & bno & "-Document6.jpg")
-            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Document6.jpg")
+            If IO.File.Exists(Application.StartupPath & "\Photo\" & bno & "-Document6.jpg") Then My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Document6.jpg")
         Catch ex As Exception
+            MsgBox(ex.ToString)
 
         End Try
     End Sub
