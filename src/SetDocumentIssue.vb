@@ -31,12 +31,9 @@ Public Class SetDocumentIssue
             If System.IO.File.Exists(path3) = True Then
 
                 Dim img As Image = Image.FromFile(strFileName1)
-                ' This replaces whatever the user had on the clipboard.
-                Clipboard.SetImage(img)
-                img = Nothing
 
-                Dim iData As IDataObject = Clipboard.GetDataObject()
-                Dim bmp As Image = CType(iData.GetData(GetType(System.Drawing.Bitmap)), Image)
+                Dim bmp As Image = New Bitmap(img)
+                img.Dispose()
 
                 pic1.Image = bmp
 
@@ -83,11 +80,9 @@ Public Class SetDocumentIssue
             If System.IO.File.Exists(path3) = True Then
 
                 Dim img As Image = Image.FromFile(strFileName1)
-                Clipboard.SetImage(img)
-                img = Nothing
 
-                Dim iData As IDataObject = Clipboard.GetDataObject()
-                Dim bmp As Image = CType(iData.GetData(GetType(System.Drawing.Bitmap)), Image)
+                Dim bmp As Image = New Bitmap(img)
+                img.Dispose()
 
                 pic2.Image = bmp
 
@@ -127,11 +122,9 @@ Public Class SetDocumentIssue
             If System.IO.File.Exists(path3) = True Then
 
                 Dim img As Image = Image.FromFile(strFileName1)
-                Clipboard.SetImage(img)
-                img = Nothing
 
-                Dim iData As IDataObject = Clipboard.GetDataObject()
-                Dim bmp As Image = CType(iData.GetData(GetType(System.Drawing.Bitmap)), Image)
+                Dim bmp As Image = New Bitmap(img)
+                img.Dispose()
 
                 pic3.Image = bmp
 
@@ -178,8 +171,9 @@ Public Class SetDocumentIssue
             pic1.Image.Dispose()
             pic1.Image = Nothing
             File.Delete(Application.StartupPath & "\Photo\" + bno + "-Issue1.jpg")
-            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" + bno + "-Issue1.jpg")
+        Catch ex As NullReferenceException
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -191,8 +185,9 @@ Public Class SetDocumentIssue
             pic2.Image.Dispose()
             pic2.Image = Nothing
             File.Delete(Application.StartupPath & "\Photo\" + bno + "-Issue2.jpg")
-            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" + bno + "-Issue2.jpg")
+        Catch ex As NullReferenceException
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -204,9 +199,10 @@ Public Class SetDocumentIssue
             pic3.Image.Dispose()
             pic3.Image = Nothing
             File.Delete(Application.StartupPath & "\Photo\" + bno + "-Issue3.jpg")
-            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" + bno + "-Issue3.jpg")
 
+        Catch ex As NullReferenceException
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
