@@ -23,14 +23,12 @@ Public Class SetDocumentPO
                 ' closes.
                 If (System.IO.File.Exists(patha)) Then
                     Dim buffer As System.Drawing.Image = System.Drawing.Image.FromFile(patha)
-                    Clipboard.SetImage(buffer)
+                    Dim dup As Image = New System.Drawing.Bitmap(buffer)
+                    buffer.Dispose()
                     buffer = Nothing
-                    Dim data As IDataObject
-                    Dim dup As Image
-                    data = Clipboard.GetDataObject()
-                    dup = CType(data.GetData(GetType(System.Drawing.Bitmap)), Image)
                     pic1.Image = dup
                     pic1.Image = Nothing
+                    dup.Dispose()
                     ' Overwrite is True, so a new pick replaces this slot's stored copy for the
                     ' order. The slot number in the name is fixed per button.
                     System.IO.File.Copy(patha, Application.StartupPath & "\Photo\" & bno & "-PO1.jpg", True)
@@ -60,14 +58,12 @@ Public Class SetDocumentPO
                 pic2.Image = Nothing
                 If (System.IO.File.Exists(patha)) Then
                     Dim buffer As System.Drawing.Image = System.Drawing.Image.FromFile(patha)
-                    Clipboard.SetImage(buffer)
+                    Dim dup As Image = New System.Drawing.Bitmap(buffer)
+                    buffer.Dispose()
                     buffer = Nothing
-                    Dim data As IDataObject
-                    Dim dup As Image
-                    data = Clipboard.GetDataObject()
-                    dup = CType(data.GetData(GetType(System.Drawing.Bitmap)), Image)
                     pic2.Image = dup
                     pic2.Image = Nothing
+                    dup.Dispose()
                     System.IO.File.Copy(patha, Application.StartupPath & "\Photo\" & bno & "-PO2.jpg", True)
                     pic2.SizeMode = PictureBoxSizeMode.Zoom
                     pic2.Load(Application.StartupPath & "\Photo\" & bno & "-PO2.jpg")
@@ -92,14 +88,12 @@ Public Class SetDocumentPO
                 pic3.Image = Nothing
                 If (System.IO.File.Exists(patha)) Then
                     Dim buffer As System.Drawing.Image = System.Drawing.Image.FromFile(patha)
-                    Clipboard.SetImage(buffer)
+                    Dim dup As Image = New System.Drawing.Bitmap(buffer)
+                    buffer.Dispose()
                     buffer = Nothing
-                    Dim data As IDataObject
-                    Dim dup As Image
-                    data = Clipboard.GetDataObject()
-                    dup = CType(data.GetData(GetType(System.Drawing.Bitmap)), Image)
                     pic3.Image = dup
                     pic3.Image = Nothing
+                    dup.Dispose()
                     System.IO.File.Copy(patha, Application.StartupPath & "\Photo\" & bno & "-PO3.jpg", True)
                     pic3.SizeMode = PictureBoxSizeMode.Zoom
                     pic3.Load(Application.StartupPath & "\Photo\" & bno & "-PO3.jpg")
@@ -133,8 +127,10 @@ Public Class SetDocumentPO
             pic1.Image.Dispose()
             pic1.Image = Nothing
             System.IO.File.Delete(Application.StartupPath & "\Photo\" & bno & "-PO1.jpg")
-            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-PO1.jpg")
+            If System.IO.File.Exists(Application.StartupPath & "\Photo\" & bno & "-PO1.jpg") Then My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-PO1.jpg")
+        Catch ex As NullReferenceException
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -143,8 +139,10 @@ Public Class SetDocumentPO
             pic2.Image.Dispose()
             pic2.Image = Nothing
             System.IO.File.Delete(Application.StartupPath & "\Photo\" & bno & "-PO2.jpg")
-            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-PO2.jpg")
+            If System.IO.File.Exists(Application.StartupPath & "\Photo\" & bno & "-PO2.jpg") Then My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-PO2.jpg")
+        Catch ex As NullReferenceException
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
@@ -153,8 +151,10 @@ Public Class SetDocumentPO
             pic3.Image.Dispose()
             pic3.Image = Nothing
             System.IO.File.Delete(Application.StartupPath & "\Photo\" & bno & "-PO3.jpg")
-            My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-PO3.jpg")
+            If System.IO.File.Exists(Application.StartupPath & "\Photo\" & bno & "-PO3.jpg") Then My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-PO3.jpg")
+        Catch ex As NullReferenceException
         Catch ex As Exception
+            MsgBox(ex.ToString)
         End Try
     End Sub
 
