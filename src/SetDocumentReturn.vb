@@ -24,15 +24,11 @@ Public Class SetDocumentReturn
 
 
                 Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(str)
-                Dim data As System.Windows.Forms.IDataObject
-
-                ' This replaces whatever the user had on the clipboard.
-                Clipboard.SetImage(img)
-                img = Nothing
 
 
-                data = Clipboard.GetDataObject()
-                Dim bmap As System.Drawing.Image = data.GetData(GetType(System.Drawing.Bitmap))
+
+                Dim bmap As System.Drawing.Image = New Bitmap(img)
+                img.Dispose()
 
                 pic1.Image = bmap
 
@@ -68,14 +64,11 @@ Public Class SetDocumentReturn
 
 
                 Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(str)
-                Dim data As System.Windows.Forms.IDataObject
-
-                Clipboard.SetImage(img)
-                img = Nothing
 
 
-                data = Clipboard.GetDataObject()
-                Dim bmap As System.Drawing.Image = data.GetData(GetType(System.Drawing.Bitmap))
+
+                Dim bmap As System.Drawing.Image = New Bitmap(img)
+                img.Dispose()
 
                 pic2.Image = bmap
 
@@ -108,14 +101,11 @@ Public Class SetDocumentReturn
 
 
                 Dim img As System.Drawing.Image = System.Drawing.Image.FromFile(str)
-                Dim data As System.Windows.Forms.IDataObject
-
-                Clipboard.SetImage(img)
-                img = Nothing
 
 
-                data = Clipboard.GetDataObject()
-                Dim bmap As System.Drawing.Image = data.GetData(GetType(System.Drawing.Bitmap))
+
+                Dim bmap As System.Drawing.Image = New Bitmap(img)
+                img.Dispose()
 
                 pic3.Image = bmap
 
