@@ -22,6 +22,7 @@ Public Class SetDocumentShortage
 
             filepath = od1.FileName
 
+            If pic1.Image IsNot Nothing Then pic1.Image.Dispose()
             pic1.Image = Nothing
 
 
@@ -29,13 +30,10 @@ Public Class SetDocumentShortage
 
 
                 Dim photo As System.Drawing.Image = Image.FromFile(filepath)
-                ' This replaces whatever is on the user's clipboard with the chosen image.
-                Clipboard.SetImage(photo)
-                photo = Nothing
 
-                Dim dOb As IDataObject, oImg As System.Drawing.Image
-                dOb = Clipboard.GetDataObject()
-                oImg = dOb.GetData(GetType(System.Drawing.Bitmap))
+                Dim oImg As System.Drawing.Image
+                oImg = New Bitmap(photo)
+                photo.Dispose()
 
                 pic1.Image = oImg
                 pic1.Image = Nothing
@@ -67,6 +65,7 @@ Public Class SetDocumentShortage
 
             filepath = od1.FileName
 
+            If pic2.Image IsNot Nothing Then pic2.Image.Dispose()
             pic2.Image = Nothing
 
 
@@ -74,12 +73,10 @@ Public Class SetDocumentShortage
 
 
                 Dim photo As System.Drawing.Image = Image.FromFile(filepath)
-                Clipboard.SetImage(photo)
-                photo = Nothing
 
-                Dim dOb As IDataObject, oImg As System.Drawing.Image
-                dOb = Clipboard.GetDataObject()
-                oImg = dOb.GetData(GetType(System.Drawing.Bitmap))
+                Dim oImg As System.Drawing.Image
+                oImg = New Bitmap(photo)
+                photo.Dispose()
 
                 pic2.Image = oImg
                 pic2.Image = Nothing
@@ -107,6 +104,7 @@ Public Class SetDocumentShortage
 
             filepath = od1.FileName
 
+            If pic3.Image IsNot Nothing Then pic3.Image.Dispose()
             pic3.Image = Nothing
 
 
@@ -114,12 +112,10 @@ Public Class SetDocumentShortage
 
 
                 Dim photo As System.Drawing.Image = Image.FromFile(filepath)
-                Clipboard.SetImage(photo)
-                photo = Nothing
 
-                Dim dOb As IDataObject, oImg As System.Drawing.Image
-                dOb = Clipboard.GetDataObject()
-                oImg = dOb.GetData(GetType(System.Drawing.Bitmap))
+                Dim oImg As System.Drawing.Image
+                oImg = New Bitmap(photo)
+                photo.Dispose()
 
                 pic3.Image = oImg
                 pic3.Image = Nothing
