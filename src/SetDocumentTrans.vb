@@ -25,13 +25,12 @@ Public Class SetDocumentTrans
 
             If File.Exists(fname) Then
                 Dim img As Image = Image.FromFile(fname)
-                Clipboard.SetImage(img)
-                img = Nothing
-                Dim iData As IDataObject = Clipboard.GetDataObject()
                 Dim myImage As Drawing.Image
-                myImage = iData.GetData(GetType(System.Drawing.Bitmap))
+                myImage = New Bitmap(img)
+                img.Dispose()
                 Me.pic1.Image = myImage
                 Me.pic1.Image = Nothing
+                myImage.Dispose()
                 ' Overwrite is on, so choosing a new file replaces this slot's stored document for
                 ' the transfer number.
                 File.Copy(fname, Application.StartupPath & "\Photo\" & bno & "-Transfer1.jpg", True)
@@ -64,13 +63,12 @@ Public Class SetDocumentTrans
 
             If File.Exists(fname) Then
                 Dim img As Image = Image.FromFile(fname)
-                Clipboard.SetImage(img)
-                img = Nothing
-                Dim iData As IDataObject = Clipboard.GetDataObject()
                 Dim myImage As Drawing.Image
-                myImage = iData.GetData(GetType(System.Drawing.Bitmap))
+                myImage = New Bitmap(img)
+                img.Dispose()
                 Me.pic2.Image = myImage
                 Me.pic2.Image = Nothing
+                myImage.Dispose()
                 File.Copy(fname, Application.StartupPath & "\Photo\" & bno & "-Transfer2.jpg", True)
                 Me.pic2.SizeMode = PictureBoxSizeMode.Zoom
                 pic2.Load(Application.StartupPath & "\Photo\" & bno & "-Transfer2.jpg")
@@ -97,13 +95,12 @@ Public Class SetDocumentTrans
 
             If File.Exists(fname) Then
                 Dim img As Image = Image.FromFile(fname)
-                Clipboard.SetImage(img)
-                img = Nothing
-                Dim iData As IDataObject = Clipboard.GetDataObject()
                 Dim myImage As Drawing.Image
-                myImage = iData.GetData(GetType(System.Drawing.Bitmap))
+                myImage = New Bitmap(img)
+                img.Dispose()
                 Me.pic3.Image = myImage
                 Me.pic3.Image = Nothing
+                myImage.Dispose()
                 File.Copy(fname, Application.StartupPath & "\Photo\" & bno & "-Transfer3.jpg", True)
                 Me.pic3.SizeMode = PictureBoxSizeMode.Zoom
                 pic3.Load(Application.StartupPath & "\Photo\" & bno & "-Transfer3.jpg")
@@ -141,6 +138,12 @@ Public Class SetDocumentTrans
             Me.pic1.Image = Nothing
             File.Delete(Application.StartupPath & "\Photo\" & bno & "-Transfer1.jpg")
             My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Transfer1.jpg")
+        Catch ex As FileNotFoundException
+            ' The second delete finds the file already removed by the first.
+        Catch ex As IOException
+            MsgBox(ex.ToString)
+        Catch ex As UnauthorizedAccessException
+            MsgBox(ex.ToString)
         Catch ex As Exception
 
         End Try
@@ -152,6 +155,11 @@ Public Class SetDocumentTrans
             Me.pic2.Image = Nothing
             File.Delete(Application.StartupPath & "\Photo\" & bno & "-Transfer2.jpg")
             My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Transfer2.jpg")
+        Catch ex As FileNotFoundException
+        Catch ex As IOException
+            MsgBox(ex.ToString)
+        Catch ex As UnauthorizedAccessException
+            MsgBox(ex.ToString)
         Catch ex As Exception
 
         End Try
@@ -163,6 +171,11 @@ Public Class SetDocumentTrans
             Me.pic3.Image = Nothing
             File.Delete(Application.StartupPath & "\Photo\" & bno & "-Transfer3.jpg")
             My.Computer.FileSystem.DeleteFile(Application.StartupPath & "\Photo\" & bno & "-Transfer3.jpg")
+        Catch ex As FileNotFoundException
+        Catch ex As IOException
+            MsgBox(ex.ToString)
+        Catch ex As UnauthorizedAccessException
+            MsgBox(ex.ToString)
         Catch ex As Exception
 
         End Try
