@@ -89,13 +89,9 @@ Public Class ShortageDamageReport
         ' PDF is written at most once per stored period.
         If LastDamRepoPeriod = pt Then
         Else
-            ' The new period is saved before the report is built, so an error later in this block
-            ' is not retried on the next load.
+            ' The new period is saved only after the PDF is written, so a failed report is tried
+            ' again on the next load.
             If cn.State = ConnectionState.Closed Then cn.Open()
-            st = "update Settings set LastDamRepoPeriod='" & pt & "'"
-            cmd = New OleDb.OleDbCommand(st, cn)
-            cmd.ExecuteNonQuery()
-            LastDamRepoPeriod = pt
             st = "insert into Issue_PrintDamage select m.*,Commodity,Unit,Qty,ItemRem,Location,GRNno from Issue_Master m, Issue_Item i " & _
             "where cdate(Damage_Date)  between cdate('" & pd1 & "') and cdate('" & pd2 & "') and m.Damage_Id=i.Damage_Id order by cdate(Damage_Date)"
 
@@ -196,7 +192,12 @@ Public Class ShortageDamageReport
                         End With
                         .Export()
                     End With
+                    st = "update Settings set LastDamRepoPeriod='" & pt & "'"
+                    cmd = New OleDb.OleDbCommand(st, cn)
+                    cmd.ExecuteNonQuery()
+                    LastDamRepoPeriod = pt
                 Catch ex As Exception
+                    MsgBox(" PDF Export Error " + ex.ToString)
                 End Try
             Catch ex As Exception
                 MsgBox(" Empty Field / Database / Duplicte Value Error " + ex.ToString)
@@ -280,8 +281,8 @@ Public Class ShortageDamageReport
             Exit Sub
         End If
         Dim cc As Integer
-        cc = CType(cp, Integer)
-        c = cno.Items.IndexOf(cc)
+        If Not Integer.TryParse(cp, cc) Then Exit Sub
+        c = cno.FindStringExact(cc.ToString)
         ' c of 0 means the first item and -1 means the number is not in the list. Both stop here.
         If c < 1 Then Exit Sub
         c = c - 1
@@ -296,12 +297,12 @@ Public Class ShortageDamageReport
             Exit Sub
         End If
         ' An empty number starts at the first item. A number not in the list also lands on the
-        ' first, since IndexOf gives -1.
+        ' first, since the search gives -1.
         If cp = "" Then
             c = 0
         Else
-            cc = CType(cp, Integer)
-            c = cno.Items.IndexOf(cc)
+            If Not Integer.TryParse(cp, cc) Then Exit Sub
+            c = cno.FindStringExact(cc.ToString)
             If c = cno.Items.Count - 1 Then Exit Sub
             c = c + 1
         End If
@@ -357,11 +358,14 @@ Public Class ShortageDamageReport
         End Try
     End Sub
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim excelApp As Excel.Application = Nothing
+        Dim excelBooks As Excel.Workbook = Nothing
+        Dim excelSheet As Excel.Worksheet = Nothing
         Try
             Dim misValue As [Object] = System.Reflection.Missing.Value
-            Dim excelApp As New Excel.Application
-            Dim excelBooks As Excel.Workbook = excelApp.Workbooks.Add(misValue)
-            Dim excelSheet As Excel.Worksheet = excelBooks.Sheets("sheet1")
+            excelApp = New Excel.Application
+            excelBooks = excelApp.Workbooks.Add(misValue)
+            excelSheet = excelBooks.Sheets("sheet1")
             Dim i, j As Integer
 
             ' The rows loop stops at RowCount − 2, leaving out the grid's last row, which is the
@@ -387,15 +391,24 @@ Public Class ShortageDamageReport
                 Next
             Next
             excelSheet.Cells.EntireColumn.AutoFit()
-            excelSheet.SaveAs("report.xls", Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value)
+            excelSheet.SaveAs(IO.Path.GetFullPath("report.xls"), Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value)
             excelBooks.Close()
             excelApp.Quit()
             releaseObject(excelApp)
             releaseObject(excelBooks)
             releaseObject(excelSheet)
+            excelSheet = Nothing
+            excelBooks = Nothing
+            excelApp = Nothing
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
+            MsgBox(" Excel Export Error " + ex.ToString)
+            If excelBooks IsNot Nothing Then excelBooks.Close(False)
+            If excelApp IsNot Nothing Then excelApp.Quit()
+            If excelSheet IsNot Nothing Then releaseObject(excelSheet)
+            If excelBooks IsNot Nothing Then releaseObject(excelBooks)
+            If excelApp IsNot Nothing Then releaseObject(excelApp)
         End Try
     End Sub
     Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -52,6 +52,10 @@ Public Class OtherReportTests
         f.cno.SelectedIndex = 0
         Click(f.upMemo)
         Assert.Equal("D-2", f.RefNo.Text)
+        f.cno.Text = "two"
+        Click(f.downMemo)
+        Click(f.upMemo)
+        Assert.Equal("two", f.cno.Text)
         Click(f.exp_excel)
         Assert.Contains("Steel", IO.File.ReadAllText(Path.Combine(Folder, "report.xls")))
         f.dg1.ClearSelection()
