@@ -64,7 +64,7 @@ Public Class SiteToSiteTransfer
 
       
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
         End Try
 
     End Sub
@@ -285,6 +285,7 @@ Public Class SiteToSiteTransfer
             MsgBox(" Empty Data.")
             Exit Sub
         End If
+        Dim tr As OleDb.OleDbTransaction = Nothing
         Try
             st = "select * from CommoLocation where Location=?"
             adp = New OleDb.OleDbDataAdapter(st, cn)
@@ -297,13 +298,16 @@ Public Class SiteToSiteTransfer
             End If
 
             If cn.State = ConnectionState.Closed Then cn.Open()
+            tr = cn.BeginTransaction()
             st = "delete from SiteToSiteMaster where ID=?"
             cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.Transaction = tr
             cmd.Parameters.AddWithValue("?", CInt(cNo.Text))
             r = cmd.ExecuteNonQuery()
             If r <> 0 Then
                 st = "insert into SiteToSiteMaster values(?,?,?,?,?,?,'','n',?,?,'','')"
                 cmd = New OleDb.OleDbCommand(st, cn)
+                cmd.Transaction = tr
                 cmd.Parameters.AddWithValue("?", CInt(cNo.Text))
                 cmd.Parameters.AddWithValue("?", cdat.Text)
                 cmd.Parameters.AddWithValue("?", loc1.Text)
@@ -313,11 +317,14 @@ Public Class SiteToSiteTransfer
                 cmd.Parameters.AddWithValue("?", uuid & "[" & uuname & "]")
                 cmd.Parameters.AddWithValue("?", CStr(Now.Date))
                 cmd.ExecuteNonQuery()
+                tr.Commit()
+                tr = Nothing
                 MsgBox(" Successfully Update.")
             Else
                 MsgBox(" Invalid Transfer No.")
             End If
         Catch ex As Exception
+            If tr IsNot Nothing Then tr.Rollback()
             MsgBox("Transaction Already Exist. Improper Data." & Environment.NewLine & ex.ToString)
         Finally
             cn.Close()
@@ -330,10 +337,10 @@ Public Class SiteToSiteTransfer
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim Excel As Microsoft.Office.Interop.Excel.Application = Nothing
+        Dim WB As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim WS As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Try
-            Dim Excel As Microsoft.Office.Interop.Excel.Application
-            Dim WB As Microsoft.Office.Interop.Excel.Workbook
-            Dim WS As Microsoft.Office.Interop.Excel.Worksheet
             Dim missing As Object = System.Reflection.Missing.Value
             Excel = New Microsoft.Office.Interop.Excel.ApplicationClass
             WB = Excel.Workbooks.Add(missing)
@@ -357,18 +364,26 @@ Public Class SiteToSiteTransfer
             Next
 
             WS.Cells.EntireColumn.AutoFit()
-            WS.SaveAs("report.xls")
+            WS.SaveAs(Path.GetFullPath("report.xls"))
             WB.Close()
             Excel.Quit()
 
             releaseObject(Excel)
             releaseObject(WB)
             releaseObject(WS)
+            Excel = Nothing
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
-
+            MsgBox(ex.ToString)
+            If Excel IsNot Nothing Then
+                Excel.DisplayAlerts = False
+                Excel.Quit()
+                releaseObject(WS)
+                releaseObject(WB)
+                releaseObject(Excel)
+            End If
         End Try
     End Sub
 
@@ -495,7 +510,7 @@ Public Class SiteToSiteTransfer
                 Exit Sub
             End If
             If cn.State = ConnectionState.Closed Then cn.Open()
-            st = "insert into SiteToSiteItem values (?,?,?,?,?,?)"
+            st = "insert into SiteToSiteItem values (?,?,?,?,?,?,?)"
             cmd = New OleDb.OleDbCommand(st, cn)
             cmd.Parameters.AddWithValue("?", CInt(cNo.Text))
             cmd.Parameters.AddWithValue("?", cnam1.Text)
@@ -503,6 +518,7 @@ Public Class SiteToSiteTransfer
             cmd.Parameters.AddWithValue("?", CDbl(qty1.Text))
             cmd.Parameters.AddWithValue("?", Rem1.Text)
             cmd.Parameters.AddWithValue("?", loc2.Text)
+            cmd.Parameters.AddWithValue("?", CDbl(IIf(grnNo.Text.Trim = "", 0, grnNo.Text)))
             cmd.ExecuteNonQuery()
             st = "select * from SiteToSiteItem where Id=" & CInt(cNo.Text)
             dispItem(st)
@@ -813,7 +829,7 @@ Public Class SiteToSiteTransfer
                     End If
 
                 Catch ex As Exception
-
+                    MsgBox(com & " " & ex.ToString)
                 End Try
 
 
@@ -913,6 +929,7 @@ Public Class SiteToSiteTransfer
                     If saved <> 0 Then j = j + 1
                     m = m + 1
                 Catch ex As Exception
+                    MsgBox(stO & " " & ex.ToString)
                 End Try
             Next
             MsgBox("No.of Rows Saved=" & m)
