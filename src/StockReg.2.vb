@@ -60,12 +60,15 @@ Partial Public Class StockReg
     End Sub
 
     Private Sub exp_excel_Click(sender As System.Object, e As System.EventArgs) Handles exp_excel.Click
+        Dim ExcelObj As excel.Application = Nothing
+        Dim Exbook As excel.Workbook = Nothing
+        Dim Exsheet As excel.Worksheet = Nothing
         Try
 
             Dim Missing As Object = System.Reflection.Missing.Value
-            Dim ExcelObj As New excel.Application
-            Dim Exbook As excel.Workbook = ExcelObj.Workbooks.Add(Missing)
-            Dim Exsheet As excel.Worksheet = CType(Exbook.Sheets("sheet1"), excel.Worksheet)
+            ExcelObj = New excel.Application
+            Exbook = ExcelObj.Workbooks.Add(Missing)
+            Exsheet = CType(Exbook.Sheets("sheet1"), excel.Worksheet)
 
             For coloum As Integer = 0 To dg1.ColumnCount - 1
                 ' Excel cells are 1-based. Row 1 holds the headers, so grid row 0 lands in sheet
@@ -91,18 +94,30 @@ Partial Public Class StockReg
             Next
 
             Exsheet.Cells.EntireColumn.AutoFit()
-            Exsheet.SaveAs("report.xls")
+            Dim reportPath As String = System.IO.Path.GetFullPath("report.xls")
+            Exsheet.SaveAs(reportPath)
             Exbook.Close()
             ExcelObj.Quit()
             releaseObject(ExcelObj)
             releaseObject(Exbook)
             releaseObject(Exsheet)
+            ExcelObj = Nothing
             MsgBox("You can find the file report.xls")
             ' This opens the saved file in a new Excel process, because the instance that wrote it
             ' has already quit.
-            Process.Start("excel.Exe", "report.xls")
+            Process.Start("excel.Exe", """" & reportPath & """")
         Catch ex As Exception
-
+            If ExcelObj IsNot Nothing Then
+                Try
+                    ExcelObj.DisplayAlerts = False
+                    ExcelObj.Quit()
+                Catch
+                End Try
+                releaseObject(Exsheet)
+                releaseObject(Exbook)
+                releaseObject(ExcelObj)
+            End If
+            MsgBox(ex.Message)
         End Try
     End Sub
 
