@@ -248,6 +248,7 @@ Partial Public Class StockReg
             Module1.startDat = Module1.ds1.Tables("cha").Rows(0).Item(3).ToString
         Else
             MsgBox("Opening Data Not Present.")
+            Module1.cn.Close()
             Exit Sub
         End If
         ' An exception from one location stops the loop, and arr then holds only the locations
