@@ -54,7 +54,7 @@ Partial Public Class StockReg
             ' The earliest row is day zero. It supplies the opening balance together with that
             ' day's own purchases and issues.
             d1 = ds1.Tables("cha").Rows(0).Item(0).ToString
-            d2 = CDate(dd)
+            d2 = Now.Date
 
             Dim dh As Date
 
@@ -90,9 +90,9 @@ Partial Public Class StockReg
             j = r
             For i = 1 To kk - 1
                 dh = d1.AddDays(i)
-                ' The day key is the first 10 characters of the date's default string, so it
-                ' depends on the current culture.
-                dd = dh.ToString.Substring(0, 10)
+                ' The day key is the date's short date string, so it depends on the current
+                ' culture.
+                dd = dh.ToShortDateString
                 If p < j Then
                     sdd = ds1.Tables("cha").Rows(p).Item(0).ToString
                     purBagd = ds1.Tables("cha").Rows(p).Item(5).ToString
@@ -164,7 +164,7 @@ Partial Public Class StockReg
             For k = 0 To kk - 1
                 Try
 
-                    st = "insert into Stock" & chh & "Temp values(?," & com(k).opeBag & "," & com(k).opeQty & "," & com(k).opeRat & "," & com(k).opeAmt & "," & com(k).purBag & "," & com(k).purQty & "," & com(k).purRat & "," & com(k).purAmt & "," & com(k).issBag & "," & com(k).issQty & "," & com(k).issRat & "," & com(k).issAmt & "," & com(k).cloBag & "," & com(k).cloQty & "," & com(k).cloRat & "," & com(k).cloAmt & ")"
+                    st = "insert into Stock" & chh & "Temp values(?," & Str(com(k).opeBag) & "," & Str(com(k).opeQty) & "," & Str(com(k).opeRat) & "," & Str(com(k).opeAmt) & "," & Str(com(k).purBag) & "," & Str(com(k).purQty) & "," & Str(com(k).purRat) & "," & Str(com(k).purAmt) & "," & Str(com(k).issBag) & "," & Str(com(k).issQty) & "," & Str(com(k).issRat) & "," & Str(com(k).issAmt) & "," & Str(com(k).cloBag) & "," & Str(com(k).cloQty) & "," & Str(com(k).cloRat) & "," & Str(com(k).cloAmt) & ")"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("?", com(k).sdat)
                     cmd.ExecuteNonQuery()
@@ -258,7 +258,7 @@ Partial Public Class StockReg
                     itm = chh.Substring(0, chh.IndexOf("_"))
                     chh = chh.Substring(chh.IndexOf("_") + 1)
                     ' The seven empty strings fill the table's remaining text columns.
-                    st = "Insert into RateAmtTempNew values(?,?," & ipbag & "," & ipqty & "," & iprat & "," & ipamt & "," & pbag & "," & pqty & "," & prat & "," & pamt & "," & ibag & "," & iqty & "," & irat & "," & iamt & "," & ocBag & "," & ocQty & "," & ocRat & "," & ocAmt & ",'','','','','','','')"
+                    st = "Insert into RateAmtTempNew values(?,?," & Str(ipbag) & "," & Str(ipqty) & "," & Str(iprat) & "," & Str(ipamt) & "," & Str(pbag) & "," & Str(pqty) & "," & Str(prat) & "," & Str(pamt) & "," & Str(ibag) & "," & Str(iqty) & "," & Str(irat) & "," & Str(iamt) & "," & Str(ocBag) & "," & Str(ocQty) & "," & Str(ocRat) & "," & Str(ocAmt) & ",'','','','','','','')"
                     cmd = New OleDb.OleDbCommand(st, cn)
                     ' The parameters bind by position, so chh fills the first column and itm the
                     ' second.
