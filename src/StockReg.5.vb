@@ -39,8 +39,8 @@ Partial Public Class StockReg
                 adp.SelectCommand.Parameters.AddWithValue("?", dp2.Text)
                 Dim ds34 As New DataSet
                 Dim r4 As Integer = adp.Fill(ds34, "cha")
-                Dim startItm As String = fName.Substring(0, fName.IndexOf("_"))
-                fName = fName.Substring(fName.IndexOf("_") + 1)
+                Dim startItm As String = God.Text
+                fName = cnam.Text
 
                 For i = 0 To r4 - 1
                     Try
@@ -144,6 +144,7 @@ Partial Public Class StockReg
             startDat = ds1.Tables("cha").Rows(0).Item(3).ToString
         Else
             MsgBox("Opening Data Not Present.")
+            cn.Close()
             Exit Sub
         End If
 
@@ -189,7 +190,9 @@ Partial Public Class StockReg
                 Dim fName As String = arr(i)
                 stockCommNew(fName)
             Catch ex As Exception
-
+                MsgBox(ex.ToString)
+                Cursor = Cursors.Default
+                Exit Sub
             End Try
         Next
 
@@ -237,6 +240,7 @@ Partial Public Class StockReg
 
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         End Try
         stockCopyLocatNew()
         [Type] = "weekALLSite"
@@ -266,6 +270,7 @@ Partial Public Class StockReg
                 startDat = ds1.Tables("cha").Rows(0).Item(3).ToString
             Else
                 MsgBox("Opening Balance Data Not Present.")
+                cn.Close()
                 Exit Sub
             End If
 
@@ -300,7 +305,9 @@ Partial Public Class StockReg
                     Dim fName As String = arr(i)
                     stockCommNew(fName)
                 Catch ex As Exception
-
+                    MsgBox(ex.ToString)
+                    Cursor = Cursors.Default
+                    Exit Sub
                 End Try
             Next
 
@@ -351,6 +358,7 @@ Partial Public Class StockReg
                 startDat = ds1.Tables("cha").Rows(0).Item(3).ToString
             Else
                 MsgBox("Opening Data Not Present.")
+                cn.Close()
                 Exit Sub
             End If
 
@@ -379,7 +387,9 @@ Partial Public Class StockReg
                     Dim fName As String = arr(i)
                     stockCommNew(fName)
                 Catch ex As Exception
-
+                    MsgBox(ex.ToString)
+                    Cursor = Cursors.Default
+                    Exit Sub
                 End Try
             Next
 
