@@ -153,7 +153,7 @@ Partial Public Class StockReg
             '*********************Start Copy Print**************1stStep*************************
             ds1 = New DataSet
             ' iName holds dates here, so it is ordered with cdate rather than as text.
-            st = "select iName,Qty,Amount,Rate,Title,Remark from RateAmtTemp order by cdate(iName) ,Qty"
+            st = "select iName,Qty,Amount,Rate,Title,Remark from RateAmtTemp order by cdate(iName) ,iif(Title='Opening Balance',0,1) ,Qty"
             adp = New OleDbDataAdapter(st, cn)
             r = adp.Fill(ds1, "cha")
             ' Rows are stored from index 1, so ns(0) stays unused and the balance step can read
@@ -197,8 +197,6 @@ Partial Public Class StockReg
             cmd.Parameters.AddWithValue("?", cnam.Text & " in " & uni1.Text)
             cmd.Parameters.AddWithValue("?", dp1.Text & " To " & dp2.Text)
             cmd.ExecuteNonQuery()
-        Catch ex As Exception
-            MsgBox(ex.ToString)
         Finally
             cn.Close()
             ' This also resets the cursor for the calling handler.
@@ -397,17 +395,17 @@ Partial Public Class StockReg
                 adp = New OleDbDataAdapter(st, cn)
                 adp.SelectCommand.Parameters.AddWithValue("?", iName)
                 adp.SelectCommand.Parameters.AddWithValue("?", startDat)
-                ds2 = New DataSet
-                newC = adp.Fill(ds2, "cha")
-                If ds2.Tables("cha").Rows(0)(0).ToString <> "" Then
-                    sQty = ds2.Tables("cha").Rows(0)(0).ToString
+                ds3 = New DataSet
+                newC = adp.Fill(ds3, "cha")
+                If ds3.Tables("cha").Rows(0)(0).ToString <> "" Then
+                    sQty = ds3.Tables("cha").Rows(0)(0).ToString
                 End If
 
                 ' For example, opening 100 plus purchased 40 minus issued 30 gives 110.
                 op = dOpn + pRate - sQty
                 ' The rate is the mean of sAmt and the average purchase rate, rounded to two
                 ' places, e.g. 12 and 15 give 13.50. With op at 110 the amount is 1485.
-                rate = Format(((sAmt + pAmt) / 2), "0.00")
+                rate = Format(IIf(sAmt = 0 Or pAmt = 0, sAmt + pAmt, (sAmt + pAmt) / 2), "0.00")
                 ' The unit is held in Title until it is folded into iName below.
                 st = "insert into RateAmtTemp(iName,Qty,Rate,Amount,Title) values(?," & op & "," & rate & "," & op * rate & ",?)"
                 cmd = New OleDbCommand(st, cn)
