@@ -126,12 +126,14 @@ Partial Public Class StockReg
 
                 amt = qty * rate
 
-                ' qty, rate and amt are spliced into the SQL as text in the current culture. OleDb
-                ' binds "?" markers by position, so the two parameters must be added as iname,
-                ' then loc.
-                st = "insert into RateAmtTemp(iName,Qty,Rate,Amount,Title) values(?," & qty & "," & rate & "," & amt & ",?)"
+                ' qty, rate and amt are passed as parameters. OleDb binds "?" markers by position,
+                ' so the parameters must be added as iname, qty, rate, amt, then loc.
+                st = "insert into RateAmtTemp(iName,Qty,Rate,Amount,Title) values(?,?,?,?,?)"
                 cmd = New OleDbCommand(st, cn)
                 cmd.Parameters.AddWithValue("?", iname)
+                cmd.Parameters.AddWithValue("?", qty)
+                cmd.Parameters.AddWithValue("?", rate)
+                cmd.Parameters.AddWithValue("?", amt)
                 cmd.Parameters.AddWithValue("?", loc)
                 cmd.ExecuteNonQuery()
                 ' CommoLocationTemp ends up holding each pair's closing qty as its opening qty.
