@@ -1,4 +1,5 @@
 Imports System.Data.OleDb
+Imports System.Globalization
 Imports Microsoft.Office.Interop
 Partial Public Class StockReg
     Inherits System.Windows.Forms.Form
@@ -209,17 +210,18 @@ Partial Public Class StockReg
                 balStock = Format(CDbl(balStock), "0.000")
                 ' stPrint is overwritten on each pass, so it holds only the last item's totals.
                 stPrint = comname + " => Purchase Qty=" + CStr(purStock2) + Environment.NewLine + "Issue Qty=" + CStr(issStock2) + Environment.NewLine + "Damage Qty=" + CStr(damageStocktemp) + Environment.NewLine + "Balance Qty=" + CStr(balStock)
-                ' A failed insert is swallowed. That item is then missing from the grid while the
-                ' loop carries on.
+                ' A failed insert is reported for that item. The item is then missing from the grid
+                ' while the loop carries on.
                 Try
                     'issStock56
-                    st = "insert into Issue_ItemTemp" + " values(0,'" + comnameSql + "','" + Sp.Replace("'", "''") + "','" + locaSql + "'," + CStr(purStock2) + "," + CStr(issStock2Retu) + "," + CStr(siteStockIn2) + "," + CStr(issStock2) + "," + CStr(purStock2Retu) + "," + CStr(siteStockOut2) + "," + CStr(damageStocktemp) + "," + CStr(balStock) + "," + CStr(issStock56) + ",'')"
+                    st = "insert into Issue_ItemTemp" + " values(0,'" + comnameSql + "','" + Sp.Replace("'", "''") + "','" + locaSql + "'," + purStock2.ToString(CultureInfo.InvariantCulture) + "," + issStock2Retu.ToString(CultureInfo.InvariantCulture) + "," + siteStockIn2.ToString(CultureInfo.InvariantCulture) + "," + issStock2.ToString(CultureInfo.InvariantCulture) + "," + purStock2Retu.ToString(CultureInfo.InvariantCulture) + "," + siteStockOut2.ToString(CultureInfo.InvariantCulture) + "," + damageStocktemp.ToString(CultureInfo.InvariantCulture) + "," + balStock.ToString(CultureInfo.InvariantCulture) + "," + issStock56.ToString(CultureInfo.InvariantCulture) + ",'')"
                     ' The insert has no column list, so the value order must match
                     ' Issue_ItemTemp's column order: an id of 0, name, Sp, location, the seven
                     ' totals, balance, issStock56, then an empty text.
                     cmd = New OleDbCommand(st, cn)
                     cmd.ExecuteNonQuery()
                 Catch ex As Exception
+                    MsgBox("Stock summary could not be saved for " + comname + ". " + ex.Message)
                 End Try
             Next rno
             ' The grid shows the result of sss, not the item list from ss.
