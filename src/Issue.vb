@@ -696,7 +696,7 @@ Public Class Issue
         If isrc = "" Or cno.Items.Count = 0 Then
             Exit Sub
         End If
-        iOrder = CInt(isrc)
+        If Not Integer.TryParse(isrc, iOrder) Then Exit Sub
         ' IndexOf matches by Equals, so the item type must be the boxed Integer that iOrder
         ' becomes. Not found gives -1, which exits here like the first entry does.
         iPos = cno.Items.IndexOf(iOrder)
@@ -717,7 +717,7 @@ Public Class Issue
         If isrc = "" Then
             iPos = 0
         Else
-            iOrder = CInt(isrc)
+            If Not Integer.TryParse(isrc, iOrder) Then Exit Sub
             ' When the number is not in the list, IndexOf gives -1 and the step below moves to the
             ' first entry.
             iPos = cno.Items.IndexOf(iOrder)

@@ -541,7 +541,7 @@ Public Class ShortageDamage
         If ss = "" Or cno.Items.Count = 0 Then
             Exit Sub
         Else
-            pn = CInt(ss)
+            If Not Integer.TryParse(ss, pn) Then Exit Sub
             pr = cno.Items.IndexOf(pn)
             If pr < 1 Then
                 Exit Sub
@@ -562,7 +562,8 @@ Public Class ShortageDamage
             If pn = "" Then
                 pr = 0
             Else
-                Dim q As Integer = CInt(pn)
+                Dim q As Integer
+                If Not Integer.TryParse(pn, q) Then Exit Sub
                 pr = cno.Items.IndexOf(q)
                 If pr = cno.Items.Count - 1 Then
                     Exit Sub

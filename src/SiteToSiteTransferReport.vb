@@ -309,9 +309,9 @@ Public Class SiteToSiteTransferReport
         If ss = "" Or cno.Items.Count = 0 Then
             Exit Sub
         End If
-        pid1 = CInt(ss)
+        If Not Integer.TryParse(ss, pid1) Then Exit Sub
 
-        ' CInt and ToString give the ID in the same form as the list items. The list is in
+        ' TryParse and ToString give the ID in the same form as the list items. The list is in
         ' ascending ID order as loaded.
         pp = cno.Items.IndexOf(pid1.ToString())
         ' Exits at the first item, and also when the text is not in the list (-1).
@@ -336,7 +336,7 @@ Public Class SiteToSiteTransferReport
         If ss = "" Then
             pp = 0
         Else
-            pid1 = CInt(ss)
+            If Not Integer.TryParse(ss, pid1) Then Exit Sub
             pp = cno.Items.IndexOf(pid1.ToString())
             ' Stops at the last ID rather than wrapping around.
             If pp = cno.Items.Count - 1 Then Exit Sub
