@@ -649,6 +649,7 @@ Public Class Issue
     End Sub
 
     Private Sub modify_item_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles modify_item.Click
+        Dim tx As OleDb.OleDbTransaction = Nothing
         Try
             If cn.State = ConnectionState.Closed Then
                 cn.Open()
@@ -661,12 +662,15 @@ Public Class Issue
             ' The header is updated by deleting it and inserting it again under the same Issue_Id.
             ' The Issue_Item lines for that id are left as they are.
             st = "delete from  issue_master where Issue_Id=" & CLng(cno.Text)
+            tx = cn.BeginTransaction()
             cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.Transaction = tx
             cmd.ExecuteNonQuery()
 
             st = "insert into Issue_Master values(" & CLng(cno.Text.Trim()) & ",'" & cdat.Text.Trim() & "',?,?,?,?,'','n',?,'" & Now.Date & "',?,?)"
 
             cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.Transaction = tx
             cmd.Parameters.AddWithValue("?", proj.Text.Trim())
             cmd.Parameters.AddWithValue("?", RefNo.Text.Trim)
             cmd.Parameters.AddWithValue("?", tno.Text.Trim())
@@ -675,9 +679,12 @@ Public Class Issue
             cmd.Parameters.AddWithValue("?", flat.Text)
             cmd.Parameters.AddWithValue("?", floor.Text)
             cmd.ExecuteNonQuery()
+            tx.Commit()
+            tx = Nothing
             MsgBox("Successful Update.")
             tab1.Enabled = True
         Catch ex As Exception
+            If tx IsNot Nothing Then tx.Rollback()
             MsgBox(" Empty Field. " & ex.ToString)
         Finally
             cn.Close()

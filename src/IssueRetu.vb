@@ -381,6 +381,7 @@ Public Class IssueRetu
 
 
     Private Sub modify_item_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles modify_item.Click
+        Dim tx As OleDb.OleDbTransaction = Nothing
         Try
             If cn.State = ConnectionState.Closed Then cn.Open()
             If cno.Text.Trim = "" Or sit.Text.Trim = "" Then
@@ -389,12 +390,15 @@ Public Class IssueRetu
             End If
 
             st = "delete from  Issue_MasterRetu where Return_Id=?"
+            tx = cn.BeginTransaction()
             cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.Transaction = tx
             cmd.Parameters.AddWithValue("?", CDbl(Rno.Text))
             cmd.ExecuteNonQuery()
 
             st = "insert into Issue_MasterRetu values(?,'" & cdat.Text.Trim & "',?,?,?,?,'','n',?,'" & Now.Date & "','',?)"
             cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.Transaction = tx
             cmd.Parameters.AddWithValue("?", CDbl(Rno.Text.Trim))
             cmd.Parameters.AddWithValue("?", CDbl(cno.Text.Trim))
             cmd.Parameters.AddWithValue("?", RefNo.Text.Trim)
@@ -403,10 +407,13 @@ Public Class IssueRetu
             cmd.Parameters.AddWithValue("?", uuid & "[" & uuname & "]")
             cmd.Parameters.AddWithValue("?", sit.Text)
             cmd.ExecuteNonQuery()
+            tx.Commit()
+            tx = Nothing
 
             MsgBox("Successful Update.")
             tab1.Enabled = True
         Catch ex As Exception
+            If tx IsNot Nothing Then tx.Rollback()
             MsgBox(" Empty Field. " & ex.ToString)
         Finally
             cn.Close()

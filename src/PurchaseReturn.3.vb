@@ -77,6 +77,7 @@ x:
     End Sub
 
     Private Sub updat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles updat.Click
+        Dim tx As OleDb.OleDbTransaction = Nothing
         Try
             If cNo.Text = "" Then
                 MsgBox(" Empty Data.")
@@ -91,7 +92,9 @@ x:
 
             If cn.State = ConnectionState.Closed Then cn.Open()
             st = "delete from PurchaseMasterRetu where PurchaseId=?"
+            tx = cn.BeginTransaction()
             cmd = New OleDbCommand(st, cn)
+            cmd.Transaction = tx
             cmd.Parameters.AddWithValue("@PurchaseId", cNo.Text)
             r = cmd.ExecuteNonQuery()
             ' Zero deleted rows means no return header has this number, so nothing is re-inserted.
@@ -152,6 +155,7 @@ x:
             ' order and the parameter order below.
             st = "INSERT INTO PurchaseMasterRetu VALUES(?,?,?,?,?,?,?,0,?,?,?,?,?,?,'',?,'n',?,?,'','')"
             cmd = New OleDbCommand(st, cn)
+            cmd.Transaction = tx
             cmd.Parameters.AddWithValue("@PurchaseId", cNo.Text)
             cmd.Parameters.AddWithValue("@PDate", cdat.Text)
             cmd.Parameters.AddWithValue("@Supplier", cBuy.Text.Trim)
@@ -169,11 +173,14 @@ x:
             cmd.Parameters.AddWithValue("@UserName", uuid & "[" & uuname & "]")
             cmd.Parameters.AddWithValue("@EntryDate", CStr(Now.Date))
             cmd.ExecuteNonQuery()
+            tx.Commit()
+            tx = Nothing
             pur_gb1.Enabled = True
             MsgBox(" Successfully Updated.")
 
 
         Catch ex As Exception
+            If tx IsNot Nothing Then tx.Rollback()
             MsgBox("Wrond Data Input.")
         Finally
             cn.Close()

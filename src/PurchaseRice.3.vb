@@ -392,6 +392,7 @@ Partial Public Class PurchaseRice
     End Sub
 
     Private Sub updat_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles updat.Click
+        Dim tx As OleDb.OleDbTransaction = Nothing
         Try
             If (cNo.Text = "") Then
                 MsgBox(" Empty Data.")
@@ -409,7 +410,9 @@ Partial Public Class PurchaseRice
             ' The update is a delete followed by an insert with the same PurchaseId. A zero row
             ' count means the id does not exist, so nothing is inserted.
             st = "delete from PurchaseMaster where PurchaseId=?"
+            tx = cn.BeginTransaction()
             cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.Transaction = tx
             cmd.Parameters.AddWithValue("?", cNo.Text)
             r = cmd.ExecuteNonQuery()
             If (r = 0) Then
@@ -426,6 +429,7 @@ Partial Public Class PurchaseRice
             ' figures in place of the zeros.
             st = "INSERT INTO PurchaseMaster VALUES(?,'" + cdat.Text + "',?,?,?,?,?,0,?,?,'" + invDat.Text + "','" + po_Date.Text + "',?,?,'',?,'n',?,'" + Now.Date + "','','')"
             cmd = New OleDb.OleDbCommand(st, cn)
+            cmd.Transaction = tx
             cmd.Parameters.AddWithValue("?", cNo.Text)
             cmd.Parameters.AddWithValue("?", cBuy.Text.Trim)
             cmd.Parameters.AddWithValue("?", cAdd.Text.Trim)
@@ -439,9 +443,12 @@ Partial Public Class PurchaseRice
             cmd.Parameters.AddWithValue("?", CDbl(tcsAmt.Text))
             cmd.Parameters.AddWithValue("?", uuid + "[" + uuname + "]")
             cmd.ExecuteNonQuery()
+            tx.Commit()
+            tx = Nothing
             pur_gb1.Enabled = True
             MsgBox(" Successfully Updated.")
         Catch ex As Exception
+            If tx IsNot Nothing Then tx.Rollback()
             MsgBox("Wrond Data Input.")
         Finally
             cn.Close()

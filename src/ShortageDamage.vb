@@ -495,6 +495,7 @@ Public Class ShortageDamage
     End Sub
 
     Private Sub modify_item_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles modify_item.Click
+        Dim tx As OleDb.OleDbTransaction = Nothing
         Try
             If cn.State = ConnectionState.Closed Then cn.Open()
             If cno.Text.Trim = "" Or sit.Text.Trim = "" Then
@@ -502,12 +503,15 @@ Public Class ShortageDamage
                 Exit Sub
             End If
             st = "delete from  issue_masterDamage where Damage_Id=?"
+            tx = cn.BeginTransaction()
             cmd = New OleDbCommand(st, cn)
+            cmd.Transaction = tx
             cmd.Parameters.AddWithValue("@id", CInt(cno.Text))
             cmd.ExecuteNonQuery()
 
             st = "insert into Issue_MasterDamage values(?,?,?,?,?,?,'','n',?,?,'','')"
             cmd = New OleDbCommand(st, cn)
+            cmd.Transaction = tx
             cmd.Parameters.AddWithValue("@id", CInt(cno.Text.Trim))
             cmd.Parameters.AddWithValue("@dat", cdat.Text.Trim)
             cmd.Parameters.AddWithValue("@site", sit.Text.Trim)
@@ -517,10 +521,13 @@ Public Class ShortageDamage
             cmd.Parameters.AddWithValue("@user", uuid & "[" & uuname & "]")
             cmd.Parameters.AddWithValue("@entrydate", CStr(Now.Date))
             cmd.ExecuteNonQuery()
+            tx.Commit()
+            tx = Nothing
             MsgBox("Successful Update.")
             tab1.Enabled = True
 
         Catch ex As Exception
+            If tx IsNot Nothing Then tx.Rollback()
             MsgBox(" Empty Field. " & ex.ToString)
 
         Finally
