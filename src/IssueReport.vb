@@ -112,18 +112,13 @@ Public Class IssueReport
         Dim da2 As String = Format(tm, "00") & "-" & Format(tm1, "00") & "-" & Format(yr1, "0000")
         Dim ss12 As String = da1 & " To " & da2
         ' The previous month's range doubles as a run-once marker: when Settings already holds it,
-        ' loading skips the rebuild and the PDF. Settings is updated before the report is built,
-        ' so if a later step fails the month is still marked done and is not retried on the next
-        ' load.
+        ' loading skips the rebuild and the PDF. Settings is updated only after the PDF is
+        ' written, so a failed report is tried again on the next load.
         If LastIssRepoPeriod = ss12 Then
         Else
             If cn.State = ConnectionState.Closed Then
                 cn.Open()
             End If
-            st = "update Settings set LastIssRepoPeriod='" & ss12 & "'"
-            cmd = New OleDbCommand(st, cn)
-            cmd.ExecuteNonQuery()
-            LastIssRepoPeriod = ss12
             st = "insert into Issue_Print select m.*,Commodity,Unit,Qty,ItemRem,Location,GRNno from Issue_Master m, Issue_Item i where cdate(Issue_Date)  between cdate('" & da1 & "') and cdate('" & da2 & "') and m.Issue_Id=i.Issue_Id order by cdate(Issue_Date)"
             Dim ss As String = st
             Try
@@ -212,7 +207,7 @@ Public Class IssueReport
                     Dim exportOpts As ExportOptions
                     Dim pdfFormatOpts As New PdfRtfWordFormatOptions()
                     ' One file per month, named after the first day of the range. An export error
-                    ' is swallowed, so the form still opens.
+                    ' is shown, and the form still opens.
                     diskOpts.DiskFileName = "D:\" & "NSPL-IssueReport-" & da1 & ".pdf"
                     exportOpts = rptDoc.ExportOptions
                     With exportOpts
@@ -222,8 +217,12 @@ Public Class IssueReport
                         .FormatOptions = pdfFormatOpts
                     End With
                     rptDoc.Export()
+                    st = "update Settings set LastIssRepoPeriod='" & ss12 & "'"
+                    cmd = New OleDbCommand(st, cn)
+                    cmd.ExecuteNonQuery()
+                    LastIssRepoPeriod = ss12
                 Catch ex As Exception
-
+                    MsgBox(" PDF Export Error " & ex.ToString)
                 End Try
 
             Catch MyEX As Exception

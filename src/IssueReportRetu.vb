@@ -93,17 +93,12 @@ Public Class IssueReportRetu
         last = Format(noOfDays, "00") & "-" & Format(m, "00") & "-" & Format(y, "0000")
         fromTo = start & " To " & last
 
-        ' The period is written to Settings before the report is built. If a later step fails, the
-        ' same month still counts as done and is skipped on the next call.
+        ' The period is written to Settings only after the PDF is written, so a failed report is
+        ' tried again on the next call.
         If LastIssRepoPeriod = fromTo Then
 
         Else
             If cn.State = ConnectionState.Closed Then cn.Open()
-            st = "update Settings set LastIssRepoPeriod='" & fromTo & "'"
-            cmd = New OleDb.OleDbCommand(st, cn)
-            cmd.ExecuteNonQuery()
-            LastIssRepoPeriod = fromTo
-
 
             ' Issue_PrintRetu is a scratch table that is emptied on every report run, so only one
             ' report's rows exist at a time.
@@ -194,8 +189,7 @@ Public Class IssueReportRetu
                 Try
                     Dim DiskOpts As New CrystalDecisions.Shared.DiskFileDestinationOptions
                     Dim PDFFormats As New CrystalDecisions.Shared.PdfRtfWordFormatOptions
-                    ' The file name is fixed on drive D and keyed by the month start. Export
-                    ' errors are swallowed, so no message appears if the PDF is not written.
+                    ' The file name is fixed on drive D and keyed by the month start.
                     DiskOpts.DiskFileName = "D:\ECC-IssueReturnReport-" & start & ".pdf"
                     With pdo.ExportOptions
                         .ExportDestinationType = CrystalDecisions.[Shared].ExportDestinationType.DiskFile
@@ -204,7 +198,12 @@ Public Class IssueReportRetu
                         .FormatOptions = PDFFormats
                     End With
                     pdo.Export()
+                    st = "update Settings set LastIssRepoPeriod='" & fromTo & "'"
+                    cmd = New OleDb.OleDbCommand(st, cn)
+                    cmd.ExecuteNonQuery()
+                    LastIssRepoPeriod = fromTo
                 Catch ex As Exception
+                    MsgBox(" PDF Export Error " & ex.ToString)
                 End Try
 
             Catch ex As Exception

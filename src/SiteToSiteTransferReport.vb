@@ -125,13 +125,6 @@ Public Class SiteToSiteTransferReport
                 cn.Open()
             End If
 
-            ' The period is stored before the report is built. If a later step fails, the next
-            ' load sees the same period and does not run it again.
-            st = ("update Settings set LastIssRepoPeriod='" + prd + "'")
-            cmd = New OleDbCommand(st, cn)
-            cmd.ExecuteNonQuery()
-            LastIssRepoPeriod = prd
-
             Dim ash As String
             st = "insert into Issue_Print select m.*,Commodity,Unit,Qty,ItemRem,Location,GRNno from Issue_Master m, Issue_Item i where cdate(Issue_Date)  between cdate('" + sdate + "') and cdate('" + edate + "') and m.Issue_Id=i.Issue_Id order by cdate(Issue_Date)"
             ash = st
@@ -218,8 +211,8 @@ Public Class SiteToSiteTransferReport
 
                 myReport = New IssueALLprint()
                 myReport.SetDataSource(pds.Tables("INV"))
-                ' Export errors are swallowed, so a failed PDF write gives no message. The
-                ' Settings period is already updated by then.
+                ' The Settings period is stored only after the PDF is written, so a failed
+                ' report is tried again on the next load.
                 Try
                     Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument
                     report = myReport
@@ -233,7 +226,12 @@ Public Class SiteToSiteTransferReport
                         .FormatOptions = format
                     End With
                     report.Export()
+                    st = ("update Settings set LastIssRepoPeriod='" + prd + "'")
+                    cmd = New OleDbCommand(st, cn)
+                    cmd.ExecuteNonQuery()
+                    LastIssRepoPeriod = prd
                 Catch ex As Exception
+                    MsgBox(" PDF Export Error " + ex.ToString)
                 End Try
 
             Catch ex As Exception
