@@ -845,11 +845,12 @@ Public Class Issue
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
         Dim iColumnCount As Integer
         Dim iRowCount As Integer
+        Dim oExcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             Dim missingValue As Object = System.Reflection.Missing.Value
             Dim oBook As Microsoft.Office.Interop.Excel.Workbook
             Dim osheet As Microsoft.Office.Interop.Excel.Worksheet
-            Dim oExcel As New Microsoft.Office.Interop.Excel.Application
+            oExcel = New Microsoft.Office.Interop.Excel.Application
             oBook = oExcel.Workbooks.Add(missingValue)
 
             osheet = oBook.Sheets.Item("sheet1")
@@ -876,16 +877,21 @@ Public Class Issue
             Next
 
             osheet.Cells.EntireColumn.AutoFit()
-            osheet.SaveAs("report.xls")
+            osheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             oBook.Close()
             oExcel.Quit()
             Me.releaseObject(oExcel)
             Me.releaseObject(oBook)
             Me.releaseObject(osheet)
+            oExcel = Nothing
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-
+            If oExcel IsNot Nothing Then
+                oExcel.DisplayAlerts = False
+                oExcel.Quit()
+            End If
+            MsgBox(" Excel Export Error " & ex.ToString)
         End Try
     End Sub
 

@@ -380,9 +380,9 @@ Public Class IssueReport
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim oExcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             Dim misValue As Object
-            Dim oExcel As Microsoft.Office.Interop.Excel.Application
             Dim oBook As Microsoft.Office.Interop.Excel.Workbook
             Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
             misValue = System.Reflection.Missing.Value
@@ -416,17 +416,22 @@ Public Class IssueReport
 
             oSheet.Cells.EntireColumn.AutoFit()
             'Save the Workbook and quit the Excel Application.
-            oSheet.SaveAs("report.xls")
+            oSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             oBook.Close()
             oExcel.Quit()
             releaseObject(oExcel)
             releaseObject(oBook)
             releaseObject(oSheet)
+            oExcel = Nothing
             MsgBox("You can find the file " & "report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
-
+            If oExcel IsNot Nothing Then
+                oExcel.DisplayAlerts = False
+                oExcel.Quit()
+            End If
+            MsgBox(" Excel Export Error " & ex.ToString)
         End Try
     End Sub
 
@@ -759,9 +764,9 @@ Public Class IssueReport
     ''' new-row line at the bottom.
     ''' </summary>
     Private Sub exp_excel_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim oExcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             Dim misValue As Object
-            Dim oExcel As Microsoft.Office.Interop.Excel.Application
             Dim oBook As Microsoft.Office.Interop.Excel.Workbook
             Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
             misValue = System.Reflection.Missing.Value
@@ -797,17 +802,22 @@ Public Class IssueReport
 
             oSheet.Cells.EntireColumn.AutoFit()
             'Save the Workbook and quit the Excel Application.
-            oSheet.SaveAs("report.xls")
+            oSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             oBook.Close()
             oExcel.Quit()
             releaseObject(oExcel)
             releaseObject(oBook)
             releaseObject(oSheet)
+            oExcel = Nothing
             MsgBox("You can find the file " & "report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
-
+            If oExcel IsNot Nothing Then
+                oExcel.DisplayAlerts = False
+                oExcel.Quit()
+            End If
+            MsgBox(" Excel Export Error " & ex.ToString)
         End Try
     End Sub
 

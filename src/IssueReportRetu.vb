@@ -377,8 +377,8 @@ Public Class IssueReportRetu
     End Sub
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim xlexcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
-            Dim xlexcel As Microsoft.Office.Interop.Excel.Application
             Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook
             Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet
             Dim misValue As Object = System.Reflection.Missing.Value
@@ -403,16 +403,21 @@ Public Class IssueReportRetu
                 Next
             Next
             xlWorkSheet.Cells.EntireColumn.AutoFit()
-            xlWorkSheet.SaveAs("report.xls")
+            xlWorkSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             xlWorkBook.Close()
             xlexcel.Quit()
             releaseObject(xlexcel)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
+            xlexcel = Nothing
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-
+            If xlexcel IsNot Nothing Then
+                xlexcel.DisplayAlerts = False
+                xlexcel.Quit()
+            End If
+            MsgBox(" Excel Export Error " & ex.ToString)
         End Try
     End Sub
 
@@ -754,8 +759,8 @@ Public Class IssueReportRetu
     ''' is currently shown.
     ''' </summary>
     Private Sub exp_excel_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim xlexcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
-            Dim xlexcel As Microsoft.Office.Interop.Excel.Application
             Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook
             Dim xlWorkSheet As Microsoft.Office.Interop.Excel.Worksheet
             Dim misValue As Object = System.Reflection.Missing.Value
@@ -785,17 +790,22 @@ Public Class IssueReportRetu
                 Next
             Next
             xlWorkSheet.Cells.EntireColumn.AutoFit()
-            xlWorkSheet.SaveAs("report.xls")
+            xlWorkSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             xlWorkBook.Close()
             xlexcel.Quit()
             ' Quit comes before the releases, so Excel is asked to close even if a release fails.
             releaseObject(xlexcel)
             releaseObject(xlWorkBook)
             releaseObject(xlWorkSheet)
+            xlexcel = Nothing
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-
+            If xlexcel IsNot Nothing Then
+                xlexcel.DisplayAlerts = False
+                xlexcel.Quit()
+            End If
+            MsgBox(" Excel Export Error " & ex.ToString)
         End Try
     End Sub
 

@@ -557,10 +557,10 @@ Public Class IssueRetu
         End Try
     End Sub
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim appXL As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             Dim i, j As Integer
             Dim missing As Object = System.Reflection.Missing.Value
-            Dim appXL As Microsoft.Office.Interop.Excel.Application
             Dim wbXl As Microsoft.Office.Interop.Excel.Workbook
             Dim shXL As Microsoft.Office.Interop.Excel.Worksheet
             appXL = New Microsoft.Office.Interop.Excel.Application
@@ -585,16 +585,21 @@ Public Class IssueRetu
                 Next
             Next
             shXL.Cells.EntireColumn.AutoFit()
-            shXL.SaveAs("report.xls")
+            shXL.SaveAs(IO.Path.GetFullPath("report.xls"))
             wbXl.Close()
             appXL.Quit()
             releaseObject(appXL)
             releaseObject(wbXl)
             releaseObject(shXL)
+            appXL = Nothing
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-
+            If appXL IsNot Nothing Then
+                appXL.DisplayAlerts = False
+                appXL.Quit()
+            End If
+            MsgBox(" Excel Export Error " & ex.ToString)
         End Try
     End Sub
 

@@ -34,9 +34,10 @@ Partial Public Class PurchaseRice
     ''' message.
     ''' </summary>
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
+        Dim oExcel As Excel.Application = Nothing
         Try
             Dim misValue As Object = System.Reflection.Missing.Value
-            Dim oExcel As New Excel.ApplicationClass
+            oExcel = New Excel.ApplicationClass
             Dim oBook As Excel.Workbook
             Dim oSheet As Excel.Worksheet
             Dim index As Integer
@@ -77,19 +78,24 @@ Partial Public Class PurchaseRice
             oSheet.Cells.EntireColumn.AutoFit()
             ' The same file name is reused on every export and opened again below, so both strings
             ' must stay equal.
-            oSheet.SaveAs("report.xls")
+            oSheet.SaveAs(IO.Path.GetFullPath("report.xls"))
             oBook.Close()
             oExcel.Quit()
             ' Each COM object is released so the Excel process can exit after Quit.
             releaseObject(oExcel)
             releaseObject(oBook)
             releaseObject(oSheet)
+            oExcel = Nothing
 
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
-
+            If oExcel IsNot Nothing Then
+                oExcel.DisplayAlerts = False
+                oExcel.Quit()
+            End If
+            MsgBox(" Excel Export Error " & ex.ToString)
         End Try
     End Sub
     Sub init()

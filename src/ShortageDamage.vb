@@ -669,13 +669,14 @@ Public Class ShortageDamage
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
         'Excel export
 
+        Dim xlApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             Dim i, j As Integer
             Dim misValue As Object = System.Reflection.Missing.Value
 
             'Application is an Excel instance
 
-            Dim xlApp As New Microsoft.Office.Interop.Excel.ApplicationClass
+            xlApp = New Microsoft.Office.Interop.Excel.ApplicationClass
 
             'workbooks object contain xlApp objects
 
@@ -726,7 +727,7 @@ Public Class ShortageDamage
 
             'step 4: save it
 
-            xlWS.SaveAs("report.xls")
+            xlWS.SaveAs(IO.Path.GetFullPath("report.xls"))
 
             xlWB.Close()
 
@@ -737,13 +738,18 @@ Public Class ShortageDamage
             releaseObject(xlWB)
 
             releaseObject(xlWS)
+            xlApp = Nothing
 
             MsgBox("You can find the file report.xls")
 
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
-
+            If xlApp IsNot Nothing Then
+                xlApp.DisplayAlerts = False
+                xlApp.Quit()
+            End If
+            MsgBox(" Excel Export Error " & ex.ToString)
         End Try
     End Sub
 

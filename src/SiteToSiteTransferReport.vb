@@ -375,9 +375,10 @@ Public Class SiteToSiteTransferReport
 
     Private Sub exp_excel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim i, j As Integer
+        Dim ExcelApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             Dim myType As Object = System.Reflection.Missing.Value
-            Dim ExcelApp As New Microsoft.Office.Interop.Excel.Application
+            ExcelApp = New Microsoft.Office.Interop.Excel.Application
             Dim Workbk As Microsoft.Office.Interop.Excel.Workbook = ExcelApp.Workbooks.Add(myType)
             Dim myWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = Workbk.Sheets("sheet1")
 
@@ -399,18 +400,24 @@ Public Class SiteToSiteTransferReport
             Next
             'Save the Workbook 
             myWorkSheet.Cells.EntireColumn.AutoFit()
-            myWorkSheet.SaveAs("report.xls", myType, myType, myType, myType, myType, myType, myType, myType, myType)
+            myWorkSheet.SaveAs(IO.Path.GetFullPath("report.xls"), myType, myType, myType, myType, myType, myType, myType, myType, myType)
 
             Workbk.Close(myType, myType, myType)
             ExcelApp.Quit()
             releaseObject(ExcelApp)
             releaseObject(Workbk)
             releaseObject(myWorkSheet)
+            ExcelApp = Nothing
 
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
+            If ExcelApp IsNot Nothing Then
+                ExcelApp.DisplayAlerts = False
+                ExcelApp.Quit()
+            End If
+            MsgBox(" Excel Export Error " & ex.ToString)
         End Try
     End Sub
 
@@ -732,9 +739,10 @@ Public Class SiteToSiteTransferReport
     End Sub
     Private Sub exp_excel_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click
         Dim i, j As Integer
+        Dim ExcelApp As Microsoft.Office.Interop.Excel.Application = Nothing
         Try
             Dim myType As Object = System.Reflection.Missing.Value
-            Dim ExcelApp As New Microsoft.Office.Interop.Excel.Application
+            ExcelApp = New Microsoft.Office.Interop.Excel.Application
 
             Dim Workbk As Microsoft.Office.Interop.Excel.Workbook = ExcelApp.Workbooks.Add(myType)
 
@@ -762,7 +770,7 @@ Public Class SiteToSiteTransferReport
             Next
             'Save the Workbook 
             myWorkSheet.Cells.EntireColumn.AutoFit()
-            myWorkSheet.SaveAs("report.xls", myType, myType, myType, myType, myType, myType, myType, myType, myType)
+            myWorkSheet.SaveAs(IO.Path.GetFullPath("report.xls"), myType, myType, myType, myType, myType, myType, myType, myType, myType)
 
             ' The workbook is closed and Excel quit before the COM references are released.
             ' Otherwise the Excel process can stay running.
@@ -771,11 +779,17 @@ Public Class SiteToSiteTransferReport
             releaseObject(ExcelApp)
             releaseObject(Workbk)
             releaseObject(myWorkSheet)
+            ExcelApp = Nothing
 
             MsgBox("You can find the file report.xls")
-            System.Diagnostics.Process.Start("excel.Exe", "report.xls")
+            System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
+            If ExcelApp IsNot Nothing Then
+                ExcelApp.DisplayAlerts = False
+                ExcelApp.Quit()
+            End If
+            MsgBox(" Excel Export Error " & ex.ToString)
         End Try
     End Sub
 
