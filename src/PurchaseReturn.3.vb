@@ -243,7 +243,9 @@ x:
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@Credit", fAmt.Text)
                     cmd.Parameters.AddWithValue("@vNo", vno.Text)
-                    cmd.ExecuteNonQuery()
+                    If cmd.ExecuteNonQuery() = 0 Then
+                        Throw
+                    End If
                 End Try
             Else
                 ll = LedgerId(cBuy.Text)
@@ -266,7 +268,9 @@ x:
                     cmd = New OleDbCommand(st, cn)
                     cmd.Parameters.AddWithValue("@Credit", fAmt.Text)
                     cmd.Parameters.AddWithValue("@vNo", vno.Text)
-                    cmd.ExecuteNonQuery()
+                    If cmd.ExecuteNonQuery() = 0 Then
+                        Throw
+                    End If
                 End Try
             End If
             MsgBox(" Successfully Ledger Saved.")
@@ -325,9 +329,9 @@ x:
         Catch ex As Exception
         End Try
         Try
-            Dim t As Long
-            ' t is a Long, so net is rounded to a whole number before formatting, e.g. 100 + 18 -
-            ' 2.5 = 115.5 gives "116.00".
+            Dim t As Double
+            ' t is a Double, so net keeps the fraction, e.g. 100 + 18 - 2.5 = 115.5 gives
+            ' "115.50".
             t = amt.Text + 0 + ttax.Text + 0 - less.Text
             net.Text = Format(t, "0.00")
         Catch ex As Exception

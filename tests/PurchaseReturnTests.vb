@@ -57,6 +57,15 @@ Public Class PurchaseReturnTests
     End Sub
 
     <Fact>
+    Public Sub AReturnLineKeepsThePaiseOfItsNetAmount()
+        Dim f = OpenedWithReturnHeader()
+        DoubleClickLine(f.dg1, 0)
+        f.qt.Text = "0.5"
+        Click(f.bsave_1)
+        Assert.Equal(206.5, CDbl(Query("select NetAmt from PurchaseItemRetu").Rows(0)(0)))
+    End Sub
+
+    <Fact>
     Public Sub UpdateStoresTheGrandTotalAndKeepsTheRefNo()
         Dim f = OpenedWithReturnHeader()
         DoubleClickLine(f.dg1, 0)
