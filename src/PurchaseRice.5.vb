@@ -61,7 +61,7 @@ Partial Public Class PurchaseRice
             cmd.Parameters.AddWithValue("?", comm2.Text)
             cmd.Parameters.AddWithValue("?", sit.Text)
             r = cmd.ExecuteNonQuery
-            MsgBox("Successfully Deleted.")
+            If r = 0 Then MsgBox("No Posting Found.") Else MsgBox("Successfully Deleted.")
             ' The grid refresh runs while cn is still open. Finally closes it after the refresh.
             showPost_Click(sender, e)
         Catch ex As Exception
