@@ -375,7 +375,7 @@ Public Class Issue
     End Sub
 
     Private Sub txtq1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles qty.KeyDown
-        ' KeyDown cannot cancel a key, so any other key clears the whole box instead.
+        ' Any other key clears the whole box and is not typed into it.
         Dim isNotNumber As Boolean = (
         (e.KeyCode < Keys.D0 OrElse e.KeyCode > Keys.D9) AndAlso
         (e.KeyCode < Keys.NumPad0 OrElse e.KeyCode > Keys.NumPad9) AndAlso
@@ -387,6 +387,7 @@ Public Class Issue
         If isNotNumber Then
             MsgBox("Enter A Number")
             qty.Text = ""
+            e.SuppressKeyPress = True
         End If
         If e.KeyCode = 13 Then
             rem1.Focus()

@@ -130,6 +130,7 @@ Public Class IssueRetu
         If (((e.KeyCode < Keys.D0 Or e.KeyCode > Keys.D9) And (e.KeyCode < Keys.NumPad0 Or e.KeyCode > Keys.NumPad9)) And e.KeyCode <> Keys.Back And e.KeyCode <> Keys.Enter) And e.KeyCode <> Keys.OemPeriod And e.KeyCode <> Keys.Decimal Then
             MsgBox("Enter A Number")
             qty.Text = ""
+            e.SuppressKeyPress = True
         End If
         If e.KeyCode = Keys.Enter Then
             rem1.Focus()

@@ -276,6 +276,7 @@ Public Class ShortageDamage
         If (Not (e.KeyCode >= Keys.D0 And e.KeyCode <= Keys.D9) And Not (e.KeyCode >= Keys.NumPad0 And e.KeyCode <= Keys.NumPad9) And Not e.KeyCode = Keys.Back And Not e.KeyCode = Keys.Enter And Not e.KeyCode = Keys.OemPeriod And Not e.KeyCode = Keys.Decimal) Then
             MsgBox("Enter A Number")
             qty.Text = ""
+            e.SuppressKeyPress = True
         End If
         If e.KeyCode = Keys.Enter Then rem1.Focus()
 
