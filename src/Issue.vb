@@ -888,11 +888,7 @@ Public Class Issue
             MsgBox("You can find the file report.xls")
             System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-            If oExcel IsNot Nothing Then
-                oExcel.DisplayAlerts = False
-                oExcel.Quit()
-            End If
-            MsgBox(" Excel Export Error " & ex.ToString)
+            excelExportFailed(oExcel, ex)
         End Try
     End Sub
 

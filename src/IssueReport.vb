@@ -427,11 +427,7 @@ Public Class IssueReport
             System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
-            If oExcel IsNot Nothing Then
-                oExcel.DisplayAlerts = False
-                oExcel.Quit()
-            End If
-            MsgBox(" Excel Export Error " & ex.ToString)
+            excelExportFailed(oExcel, ex)
         End Try
     End Sub
 
@@ -813,11 +809,7 @@ Public Class IssueReport
             System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
-            If oExcel IsNot Nothing Then
-                oExcel.DisplayAlerts = False
-                oExcel.Quit()
-            End If
-            MsgBox(" Excel Export Error " & ex.ToString)
+            excelExportFailed(oExcel, ex)
         End Try
     End Sub
 

@@ -413,11 +413,7 @@ Public Class IssueReportRetu
             MsgBox("You can find the file report.xls")
             System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-            If xlexcel IsNot Nothing Then
-                xlexcel.DisplayAlerts = False
-                xlexcel.Quit()
-            End If
-            MsgBox(" Excel Export Error " & ex.ToString)
+            excelExportFailed(xlexcel, ex)
         End Try
     End Sub
 
@@ -801,11 +797,7 @@ Public Class IssueReportRetu
             MsgBox("You can find the file report.xls")
             System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-            If xlexcel IsNot Nothing Then
-                xlexcel.DisplayAlerts = False
-                xlexcel.Quit()
-            End If
-            MsgBox(" Excel Export Error " & ex.ToString)
+            excelExportFailed(xlexcel, ex)
         End Try
     End Sub
 

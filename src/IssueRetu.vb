@@ -596,11 +596,7 @@ Public Class IssueRetu
             MsgBox("You can find the file report.xls")
             System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-            If appXL IsNot Nothing Then
-                appXL.DisplayAlerts = False
-                appXL.Quit()
-            End If
-            MsgBox(" Excel Export Error " & ex.ToString)
+            excelExportFailed(appXL, ex)
         End Try
     End Sub
 

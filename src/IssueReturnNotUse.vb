@@ -532,11 +532,7 @@ Public Class IssueReturnNotUse
             MsgBox("You can find the file report.xls")
             System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
         Catch ex As Exception
-            If app IsNot Nothing Then
-                app.DisplayAlerts = False
-                app.Quit()
-            End If
-            MsgBox(" Excel Export Error " & ex.ToString)
+            excelExportFailed(app, ex)
         End Try
     End Sub
     Private Sub poItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

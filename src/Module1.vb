@@ -62,6 +62,18 @@ Module Module1
     End Sub
 
     ''' <summary>
+    ''' After a failed Excel export: quits the Excel that was left running, without asking to
+    ''' save, and shows the error.
+    ''' </summary>
+    Public Sub excelExportFailed(ByVal app As Microsoft.Office.Interop.Excel.Application, ByVal ex As Exception)
+        If app IsNot Nothing Then
+            app.DisplayAlerts = False
+            app.Quit()
+        End If
+        MsgBox(" Excel Export Error " & ex.ToString)
+    End Sub
+
+    ''' <summary>
     ''' Returns the first column of the first Ledger row whose Lname matches, read through Val. It
     ''' returns 0 when there is no match, and also when an exception occurs, because the function
     ''' result is never assigned in that case. Callers treat 0 as "no ledger".

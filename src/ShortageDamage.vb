@@ -746,11 +746,7 @@ Public Class ShortageDamage
             System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
-            If xlApp IsNot Nothing Then
-                xlApp.DisplayAlerts = False
-                xlApp.Quit()
-            End If
-            MsgBox(" Excel Export Error " & ex.ToString)
+            excelExportFailed(xlApp, ex)
         End Try
     End Sub
 

@@ -413,11 +413,7 @@ Public Class SiteToSiteTransferReport
             System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
-            If ExcelApp IsNot Nothing Then
-                ExcelApp.DisplayAlerts = False
-                ExcelApp.Quit()
-            End If
-            MsgBox(" Excel Export Error " & ex.ToString)
+            excelExportFailed(ExcelApp, ex)
         End Try
     End Sub
 
@@ -785,11 +781,7 @@ Public Class SiteToSiteTransferReport
             System.Diagnostics.Process.Start("excel.Exe", """" & IO.Path.GetFullPath("report.xls") & """")
 
         Catch ex As Exception
-            If ExcelApp IsNot Nothing Then
-                ExcelApp.DisplayAlerts = False
-                ExcelApp.Quit()
-            End If
-            MsgBox(" Excel Export Error " & ex.ToString)
+            excelExportFailed(ExcelApp, ex)
         End Try
     End Sub
 
