@@ -778,7 +778,7 @@ Public Class ShortageDamage
 
     End Sub
     Private Sub allM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles allM.Click
-        st = "select m.*,Commodity,Unit,Qty,ItemRem,Location from Issue_Master m, Issue_Item i where m.Issue_Id=i.Issue_Id order by m.Issue_Id"
+        st = "select m.*,Commodity,Unit,Qty,ItemRem,Location from Issue_MasterDamage m, Issue_ItemDamage i where m.Damage_Id=i.Damage_Id order by m.Damage_Id"
         showMaster(st)
 
     End Sub

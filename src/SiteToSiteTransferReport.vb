@@ -618,7 +618,7 @@ Public Class SiteToSiteTransferReport
             Dim rate1 As Single
             Dim price1 As Double
 
-            For i = 1 To issueCount - 1
+            For i = 0 To issueCount - 1
                 Msg = dsIssue.Tables("cha").Rows(i).Item(2).ToString()
                 c1 = dsIssue.Tables("cha").Rows(i).Item(12).ToString()
                 u1 = dsIssue.Tables("cha").Rows(i).Item(13).ToString()
@@ -722,7 +722,7 @@ Public Class SiteToSiteTransferReport
             MsgBox("Item/Site not Selected.")
             Exit Sub
         Else
-            st = "insert into Issue_Print select m.*,Commodity,Unit,Qty,ItemRem,Location,GRNno from Issue_Master m, Issue_Item i where Commodity='" + SqlStr(poItem.Text) + "' and IssueToProject='" + SqlStr(sit.Text) + "' and cdate(Issue_Date) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') and m.Issue_Id=i.Issue_Id order by cdate(Issue_Date)"
+            st = "insert into SiteToSitePrint (ID,TransferDate,ToLocation,RefNo,Vehicle,Remark,Note1,Lock,IssuedBy,PreparedDate,ApprovedBy,ApprovedDate,Commodity,Unit,Qty,ItemRem,FromLocation,GRNno) select m.*,Commodity,Unit,Qty,ItemRem,Location,GRNno from Issue_Master m, Issue_Item i where Commodity='" + SqlStr(poItem.Text) + "' and IssueToProject='" + SqlStr(sit.Text) + "' and cdate(Issue_Date) between cdate('" + dp1.Text + "') and cdate('" + dp2.Text + "') and m.Issue_Id=i.Issue_Id order by cdate(Issue_Date)"
             filter(st, sender.Text)
         End If
 
@@ -730,7 +730,7 @@ Public Class SiteToSiteTransferReport
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         uptoFlag = 1
-        st = "insert into Issue_Print select m.*,Commodity,Unit,Qty,ItemRem,Location,GRNno from Issue_Master m, Issue_ItemReturn i where cdate(Issue_Date) <= cdate('" + dp2.Text + "') and m.Issue_Id=i.Issue_Id order by cdate(Issue_Date)"
+        st = "insert into SiteToSitePrint (ID,TransferDate,ToLocation,RefNo,Vehicle,Remark,Note1,Lock,IssuedBy,PreparedDate,ApprovedBy,ApprovedDate,Commodity,Unit,Qty,ItemRem,FromLocation,GRNno) select m.*,Commodity,Unit,Qty,ItemRem,Location,GRNno from Issue_Master m, Issue_ItemReturn i where cdate(Issue_Date) <= cdate('" + dp2.Text + "') and m.Issue_Id=i.Issue_Id order by cdate(Issue_Date)"
         filter(st, sender.Text)
     End Sub
     Private Sub exp_excel_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles exp_excel.Click

@@ -58,6 +58,8 @@ Public Class DamageTests
         Assert.Equal(0, Query("select * from Issue_ItemDamage where Damage_Id=2").Rows.Count)
         Click(f.Button3)
         Assert.Equal(0, Query("select * from Issue_MasterDamage where Damage_Id=2").Rows.Count)
+        Click(f.allM)
+        Assert.Equal("D-1", f.dg1.Rows(0).Cells("RefNo").Value)
     End Sub
 
     <Fact>

@@ -77,6 +77,9 @@ Public Class IssueReturnTests
         f.crem.Text = "wet bags"
         Click(f.modify_item)
         Assert.Equal("wet bags", Query("select Remark from Issue_MasterRetu where Return_Id=1").Rows(0)(0))
+        f.cno.Text = "first"
+        Click(f.modify_item)
+        Assert.Equal("wet bags", Query("select Remark from Issue_MasterRetu where Return_Id=1").Rows(0)(0))
     End Sub
 
     <Fact>

@@ -133,6 +133,28 @@ Public Class OtherReportTests
     End Sub
 
     <Fact>
+    Public Sub TransferReportReportsTheIssuesOfAnItemForABlockAndBlockWise()
+        Stock(1, "Cement", 10, "Store A", 350)
+        Exec("insert into Issue_Master values(1,'05-04-2025','A EXT SITE(BLOCK-5)','R-1','','','','n','admin','','','')")
+        Exec("insert into Issue_Item values(1,'Cement','Bag',3,'','Store A',1)")
+        Exec("insert into Issue_ItemReturn values(1,'Cement','Bag',1,'','Store A',1)")
+        Dim f As New SiteToSiteTransferReport
+        f.Show()
+        f.dp1.Text = "01-04-2025"
+        f.dp2.Text = "30-04-2025"
+        f.poItem.Text = "Cement"
+        f.sit.Text = "A EXT SITE(BLOCK-5)"
+        Click(f.Button6)
+        Dim line = ShownReport().Rows.Rows.Cast(Of DataRow).Single
+        Assert.Equal({"Store A", "A EXT SITE(BLOCK-5)", "1050.00"}, {line("FromLocation"), line("ToLocation"), line("RefNo")})
+        Click(f.Button1)
+        Assert.Equal(1.0, ShownReport().Rows.Rows.Cast(Of DataRow).Single()("Qty"))
+        Assert.Equal(0, Query("select * from Issue_Print").Rows.Count)
+        Click(f.sitebase)
+        Assert.Equal(3.0, ShownReport().Rows.Rows.Cast(Of DataRow).Single()("BLOCK_1"))
+    End Sub
+
+    <Fact>
     Public Sub IssueReturnReportWritesLastMonthsReturnsOnOpening()
         Stock(1, "Cement", 10, "Store A", 350)
         Returned(2, LastMonth.AddDays(3).ToString("dd-MM-yyyy"), "Tower A", 2)
